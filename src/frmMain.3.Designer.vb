@@ -1,0 +1,52 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ActionButtonElement20 As Telerik.WinControls.UI.ActionButtonElement
+    Friend WithEvents ActionButtonElement21 As Telerik.WinControls.UI.ActionButtonElement
+    Friend WithEvents ActionButtonElement22 As Telerik.WinControls.UI.ActionButtonElement
+    Friend WithEvents ActionButtonElement23 As Telerik.WinControls.UI.ActionButtonElement
+    Friend WithEvents RadRibbonBarChunk8 As Telerik.WinControls.UI.RadRibbonBarChunk
+    Friend WithEvents ActionButtonElement24 As Telerik.WinControls.UI.ActionButtonElement
+    Friend WithEvents ActionButtonElement25 As Telerik.WinControls.UI.ActionButtonElement
+    Friend WithEvents RadRibbonBarChunk9 As Telerik.WinControls.UI.RadRibbonBarChunk
+    Friend WithEvents ActionButtonElement27 As Telerik.WinControls.UI.ActionButtonElement
+    Friend WithEvents ActionButtonElement28 As Telerik.WinControls.UI.ActionButtonElement
+    Friend WithEvents RadButtonElement2 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadButtonElement3 As Telerik.WinControls.UI.RadButtonElement
+    Friend WithEvents RadMenuItem15 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuItem16 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuItem17 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadImageButtonElement4 As Telerik.WinControls.UI.RadImageButtonElement
+    Friend WithEvents RadMenuItem18 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuItem19 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadRibbonBarButtonGroup4 As Telerik.WinControls.UI.RadRibbonBarButtonGroup
+    Friend WithEvents RadDropDownButtonElement1 As Telerik.WinControls.UI.RadDropDownButtonElement
+    Friend WithEvents RadMenuItem20 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuItem21 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuItem22 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuItem23 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents ProgressBar3 As System.Windows.Forms.ProgressBar
+    Friend WithEvents RadMenuItem26 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents ActionButtonElement2 As Telerik.WinControls.UI.ActionButtonElement
+    Friend WithEvents RadRibbonBarButtonGroup8 As Telerik.WinControls.UI.RadRibbonBarButtonGroup
+    Friend WithEvents ActionButtonElement11 As Telerik.WinControls.UI.ActionButtonElement
+    Friend WithEvents ActionButtonElement26 As Telerik.WinControls.UI.ActionButtonElement
+    Friend WithEvents ActionButtonElement1 As Telerik.WinControls.UI.ActionButtonElement
+    Friend WithEvents ActionButtonElement12 As Telerik.WinControls.UI.ActionButtonElement
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBox2 As System.Windows.Forms.ListBox
+    Friend WithEvents ListBox4 As System.Windows.Forms.ListBox
+    Friend WithEvents ContextMenuStrip3 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RunProgramToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RadRibbonBarButtonGroup9 As Telerik.WinControls.UI.RadRibbonBarButtonGroup
+    Friend WithEvents RadSplitButtonElement1 As Telerik.WinControls.UI.RadSplitButtonElement
+    Friend WithEvents RadMenuItem25 As Telerik.WinControls.UI.RadMenuItem
+    Friend WithEvents RadMenuItem27 As Telerik.WinControls.UI.RadMenuItem
+End Class
