@@ -167,7 +167,7 @@ Public Class wizard
 
         Dim system = Environment.SystemDirectory
         ' Keeps only the first character, the drive letter: "C:\Windows\System32" gives "C".
-        Dim mTextToTrim = system.Remove(1, Len(system) - 1)
+        Dim mTextToTrim = Strings.Left(system, 1)
         For Each oDrv In oFs.Drives
 
             sDrv = LCase(oDrv.DriveLetter)
@@ -696,7 +696,7 @@ Public Class wizard
     Private Sub cmdNext_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.Click
         Dim Path
         ' First three characters of the system folder, e.g. "C:\".
-        sysdrive = Environment.SystemDirectory.Substring(0, 3)
+        sysdrive = Strings.Left(Environment.SystemDirectory, 3)
         If WizNext = 0 Then 'the user wants to start the uninstall process
             Me.cmdNext.Enabled = False
             If frmMain.ForceUninstall = False Then
@@ -758,7 +758,7 @@ Public Class wizard
                 Me.cmdStopFile.Visible = True
                 Dim box2 = System.Environment.SystemDirectory
                 ' Keeps "C:\" from the system folder, so a full scan walks the whole system drive.
-                Path = box2.Remove(3, Len(box2) - 3)
+                Path = Strings.Left(box2, 3)
                 If frmMain.ForceUninstall = True Then
                     ' In forced mode the disk search uses the typed name as is, without the digit
                     ' trimming that Filetxt_TextChanged applies.
@@ -1040,7 +1040,7 @@ Public Class wizard
 
             BackingUp.Show()
             YesNo.Hide()
-            Dim crc As New ICSharpCode.SharpZipLib.Checksums.Crc32()
+            Dim crc As New ICSharpCode.SharpZipLib.Checksum.Crc32()
             Dim s As ZipOutputStream = Nothing
 
             If Not File.Exists(FBU.FileName) Then

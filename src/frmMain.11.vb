@@ -431,8 +431,9 @@ Partial Public Class frmMain
 
             ' The first three characters give the drive root, e.g. "C:\Windows\system32" gives
             ' "C:\".
-            SysDrive = Environment.SystemDirectory.Substring(0, 3)
+            SysDrive = Strings.Left(Environment.SystemDirectory, 3)
             Dim di As DriveInfo.CDrive = DriveInfo.CDriveInfo.GetDriveInfo(SysDrive)
+            drivesize = di.TotalSize - di.FreeSpace
             ListDrives()
             LoadDirFilter()
         End If
@@ -580,14 +581,14 @@ Partial Public Class frmMain
                     FilesList.Items.Add(Fset1)
                 End If
                 ToolStripStatusLabel2.Text = ""
-                frmMain.numfiles.Text = "Number of files to be removed: "
+                numfiles.Text = "Number of files to be removed: "
                 If FilesList.Items.Count = 0 Then Exit Sub
                 FilesList.AutoResizeColumns(ColumnHeaderAutoResizeStyle.ColumnContent)
             Else
                 If MsgBox("No files have been removed, would you like to clear the search list now ?.", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     FilesList.Items.Clear()
                     ToolStripStatusLabel2.Text = "Number of files to be removed: "
-                    frmMain.numfiles.Text = "Number of files to be removed: "
+                    numfiles.Text = "Number of files to be removed: "
                     percentdone.Text = "0%"
                     ProgressBar1.Value = 0
 
@@ -604,9 +605,9 @@ Partial Public Class frmMain
             If MsgBox("No files are selected to be removed, would you like to clear the search list now ?.", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 FilesList.Items.Clear()
                 ToolStripStatusLabel2.Text = "0"
-                frmMain.numfiles.Text = "Number of files to be removed: "
-                frmMain.percentdone.Text = "0%"
-                frmMain.ProgressBar1.Value = 0
+                numfiles.Text = "Number of files to be removed: "
+                percentdone.Text = "0%"
+                ProgressBar1.Value = 0
 
             Else
                 MsgBox("No files have been removed form your PC", MsgBoxStyle.Information)
@@ -616,9 +617,9 @@ Partial Public Class frmMain
         End If
         ' Every path that reaches here resets the counters, so the next cleanup starts from zero.
         ToolStripStatusLabel2.Text = "0"
-        frmMain.numfiles.Text = "Number of files to be removed: "
-        frmMain.percentdone.Text = "0%"
-        frmMain.ProgressBar1.Value = 0
+        numfiles.Text = "Number of files to be removed: "
+        percentdone.Text = "0%"
+        ProgressBar1.Value = 0
         Removed = 0
     End Sub
 

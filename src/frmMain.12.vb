@@ -604,7 +604,7 @@ Partial Public Class frmMain
 
         ' "*.*" matches every file, including ones without an extension.
         Dim filters() As String = New String() {"*.*"}
-        For Each filter In filters
+        For Each filter As String In filters
             files = Directory.GetFiles(dirN, filter)
 
             For Each file In files

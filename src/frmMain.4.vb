@@ -223,6 +223,7 @@ FLoadError:
         Me.Hide()
 
         AppPath = Application.StartupPath
+        Windows64 = IsPlatformX64()
         Me.Text = "Cleanse Uninstaller Pro 7.0.9"
         Dim MISC As Object
 
@@ -245,7 +246,7 @@ FLoadError:
         ' list.
         ShowBrokenEntriesOn = 1
         ' First three characters of the system directory, e.g. "C:\".
-        SysDrive = System.Environment.SystemDirectory.Substring(0, 3)
+        SysDrive = Strings.Left(System.Environment.SystemDirectory, 3)
         TabItem1.PerformClick()
         LoadLang(Lang)
         ShowBrokenEntriesOn = 0

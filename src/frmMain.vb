@@ -132,39 +132,6 @@ Partial Public Class frmMain
     Public SystemComponent As Integer
     Public FilterSysCom As Integer
     Public Windows64 As Boolean
-    ''' <summary>
-    ''' GetNativeSystemInfo reports the real processor architecture even when this process runs as
-    ''' 32-bit under WOW64, where GetSystemInfo would report x86. The empty body is never run,
-    ''' because the attribute routes the call to kernel32. SYSTEM_INFO is passed ByRef because the
-    ''' function fills it in.
-    ''' </summary>
-    <System.Runtime.InteropServices.DllImport("kernel32.dll", SetLastError:=True, CharSet:=System.Runtime.InteropServices.CharSet.Auto)> _
-    Public Shared Sub GetNativeSystemInfo(ByRef lpSystemInfo As SYSTEM_INFO)
-    End Sub
-
-    ''' <summary>
-    ''' Returns the number of characters written, not counting the terminator, and 0 on failure. If
-    ''' the buffer is too small, it writes nothing and returns the size needed including the
-    ''' terminator, so a result greater than intBufferSize means the call must be repeated with a
-    ''' larger buffer. intBufferSize must not exceed the StringBuilder's capacity. Auto selects the
-    ''' Unicode entry point, and a Declare statement sets SetLastError, so Marshal.GetLastWin32Error
-    ''' gives the cause of a 0 result.
-    ''' </summary>
-    Private Declare Auto Function GetShortPathName Lib "kernel32.dll" _
-      (ByVal strLongPath As String, _
-       ByVal objStringBuilder As StringBuilder, _
-       ByVal intBufferSize As Integer) As Integer
-
-    ''' <summary>
-    ''' Follows the same return rules as GetShortPathName: a result above intBufferSize is the
-    ''' required size, and 0 is failure. The path must exist, because each component is looked up on
-    ''' disk.
-    ''' </summary>
-    Private Declare Auto Function GetLongPathName Lib "kernel32.dll" _
-  (ByVal strShortPath As String, _
-   ByVal objStringBuilder As StringBuilder, _
-   ByVal intBufferSize As Integer) As Integer
-
     Friend WithEvents TabItem2 As Telerik.WinControls.UI.TabItem
     Friend WithEvents TabItem3 As Telerik.WinControls.UI.TabItem
     Friend WithEvents TabItem4 As Telerik.WinControls.UI.TabItem

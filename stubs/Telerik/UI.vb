@@ -168,7 +168,7 @@ Namespace Telerik.WinControls.UI
         Implements ISupportInitialize
 
         Private ReadOnly TopRow As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 30}
-        Private ReadOnly ChunkRow As New FlowLayoutPanel With {.Dock = DockStyle.Fill}
+        Private ReadOnly ChunkRow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False, .AutoScroll = True}
         Private ReadOnly Tips As New ToolTip
 
         Public ReadOnly Property CommandTabs As New List(Of RadRibbonBarCommandTab)
@@ -216,12 +216,13 @@ Namespace Telerik.WinControls.UI
         Private Sub ShowCommandTab(ByVal CommandTab As RadRibbonBarCommandTab)
             ChunkRow.Controls.Clear()
             For Each Chunk As RadItem In CommandTab.Items
-                Dim Group As New GroupBox With {.Text = Chunk.Text, .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink}
-                Dim Buttons As New FlowLayoutPanel With {.AutoSize = True, .Dock = DockStyle.Fill, .WrapContents = False}
+                Dim Group As New GroupBox With {.Text = Chunk.Text}
+                Dim Buttons As New FlowLayoutPanel With {.AutoSize = True, .Location = New Point(3, 18), .WrapContents = False}
                 For Each Item As RadItem In CType(Chunk, RadRibbonBarChunk).Items
                     If TypeOf Item Is RadButtonElement Then Buttons.Controls.Add(NewButton(Item, False))
                 Next
                 Group.Controls.Add(Buttons)
+                Group.Size = New Size(Math.Max(Buttons.PreferredSize.Width, TextRenderer.MeasureText(Chunk.Text, Group.Font).Width) + 12, Buttons.PreferredSize.Height + 24)
                 ChunkRow.Controls.Add(Group)
             Next
         End Sub

@@ -81,6 +81,7 @@ int DestroyIcon(void *icon)
     return dispose(icon) == 0;
 }
 
+#pragma pack(push, 1)
 typedef struct {
     uint32_t dwEventType;
     uint32_t dwRestorePtType;
@@ -92,6 +93,7 @@ typedef struct {
     uint32_t nStatus;
     int64_t llSequenceNumber;
 } STATEMGRSTATUS;
+#pragma pack(pop)
 
 /* Begins (event 100) or ends (event 101) a system change: reports what it was asked and answers
    success with a rising sequence number. */

@@ -1,0 +1,5 @@
+''' <summary>
+''' Shows the progress of the wizard's zip backup in pb1.
+''' </summary>
+Public Class BackingUp
+End Class

@@ -1,0 +1,17 @@
+''' <summary>
+''' The startup lists' icon loader: hands on to frmMain.IconHandler and gives the image's index.
+''' </summary>
+Public Class ExtractIcons
+    Inherits frmMain.IconHandler
+
+    Public Function Extract(ByVal Images As ImageList, ByVal FileName As String) As Integer
+        Return AddIconByFile(FileName, 0, Images)
+    End Function
+End Class
+
+''' <summary>
+''' The uninstall lists' name for the same icon loader.
+''' </summary>
+Public Class FileIcons
+    Inherits frmMain.IconHandler
+End Class
