@@ -1,0 +1,120 @@
+Imports System.Threading
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs test bodies on one long-lived thread, so the program's default form instances (which
+''' belong to the thread that makes them) are the same in every test, and answers the modal
+''' dialogs a handler opens.
+''' </summary>
+Public Module Ui
+    Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
+    Private UiThread As Thread
+    Private ReadOnly Answers As New Queue(Of String)
+    Private AnswerTimer As System.Windows.Forms.Timer
+
+    Public Sub Run(ByVal Body As Action)
+        If UiThread Is Nothing Then
+            UiThread = New Thread(Sub()
+                                      For Each Item In Work.GetConsumingEnumerable()
+                                          Item()
+                                      Next
+                                  End Sub) With {.IsBackground = True}
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.Start()
+        End If
+        Dim Failure As Exception = Nothing
+        Dim Done As New ManualResetEventSlim
+        Work.Add(Sub()
+                     Try
+                         Body()
+                     Catch ex As Exception
+                         Failure = ex
+                     Finally
+                         Answers.Clear()
+                         Done.Set()
+                     End Try
+                 End Sub)
+        Done.Wait()
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+    End Sub
+
+    ''' <summary>
+    ''' The next modal dialogs are answered in turn by clicking the button with each text.
+    ''' </summary>
+    Public Sub Answer(ByVal ParamArray ButtonTexts As String())
+        For Each ButtonText In ButtonTexts
+            Answers.Enqueue(ButtonText)
+        Next
+        If AnswerTimer Is Nothing Then
+            AnswerTimer = New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler AnswerTimer.Tick, AddressOf AnswerDialog
+        End If
+        AnswerTimer.Start()
+    End Sub
+
+    Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs)
+        If Answers.Count = 0 Then AnswerTimer.Stop() : Return
+        Dim Dialog As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+        If Not Dialog.Modal Then Return
+        Dim Wanted = Answers.Peek()
+        For Each Found In AllControls(Dialog).OfType(Of Button)()
+            If Found.Text.Replace("&", "") = Wanted Then
+                Answers.Dequeue()
+                Found.PerformClick()
+                Return
+            End If
+        Next
+    End Sub
+
+    Private Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control).SelectMany(Function(C) {C}.Concat(AllControls(C)))
+    End Function
+
+    ''' <summary>
+    ''' Raises a control's Click as a user's click does.
+    ''' </summary>
+    Public Sub Click(ByVal Target As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' The main window as the program makes it, loaded.
+    ''' </summary>
+    Public Function MainWindow() As frmMain
+        Dim Main = Global.Cleanse.My.MyProject.Forms.frmMain
+        If Not Main.Visible Then Main.Show()
+        Return Main
+    End Function
+
+    Public Sub CloseMainWindow()
+        Global.Cleanse.My.MyProject.Forms.frmMain.Dispose()
+    End Sub
+End Module
+
+''' <summary>
+''' Uninstall entries of the tests' own, removed again afterwards.
+''' </summary>
+Public Class UninstallEntries
+    Implements IDisposable
+
+    Public Const UninstallKey As String = "Software\Microsoft\Windows\CurrentVersion\Uninstall\"
+    Private ReadOnly Made As New List(Of Tuple(Of RegistryKey, String))
+
+    Public Function Add(ByVal Hive As RegistryKey, ByVal Name As String, ByVal ParamArray Values As Object()) As UninstallEntries
+        Using Key = Hive.CreateSubKey(UninstallKey & Name)
+            For i = 0 To Values.Length - 1 Step 2
+                Key.SetValue(Values(i), Values(i + 1))
+            Next
+        End Using
+        Made.Add(Tuple.Create(Hive, UninstallKey & Name))
+        Return Me
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each Entry In Made
+            Entry.Item1.DeleteSubKeyTree(Entry.Item2, False)
+        Next
+    End Sub
+End Class
