@@ -42,20 +42,21 @@ Public Class ListviewItemSorterClass
     End Sub
 
     ''' <summary>
-    ''' Numeric when every non-empty text of the column is a number, Date when every one is a
-    ''' date, else Text.
+    ''' Numeric when every text of the column that holds a digit is a number, Date when every one
+    ''' is a date, else Text. Texts without a digit, such as "" or "NOT AVAILABLE", do not count.
     ''' </summary>
     Public Function DetectColumnType(ByVal List As ListView, ByVal ColumnIndex As Integer) As ListViewColumnType
-        Dim AllNumeric As Boolean = True, AllDates As Boolean = True
+        Dim AllNumeric As Boolean = True, AllDates As Boolean = True, Counted As Boolean = False
         For Each Item As ListViewItem In List.Items
             If ColumnIndex >= Item.SubItems.Count Then Continue For
             Dim Text As String = Trim(Item.SubItems(ColumnIndex).Text)
-            If Text = "" Then Continue For
+            If Not Text.Any(AddressOf Char.IsDigit) Then Continue For
+            Counted = True
             If Not IsNumeric(Text) Then AllNumeric = False
             If ToDate(Text) = Date.MinValue Then AllDates = False
         Next
-        If AllNumeric Then Return ListViewColumnType.Numeric
-        If AllDates Then Return ListViewColumnType.Date
+        If Counted And AllNumeric Then Return ListViewColumnType.Numeric
+        If Counted And AllDates Then Return ListViewColumnType.Date
         Return ListViewColumnType.Text
     End Function
 

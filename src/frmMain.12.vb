@@ -83,7 +83,7 @@ Partial Public Class frmMain
             TextBox3.BackColor = Color.White
 
             ' The comparison is exact, including case and the trailing backslash.
-            If LMorCU = "My Computer\HKEY_CURRENT_USER\" Then
+            If lvwPathFiles.Items(SelIndex).SubItems(10).Text = "My Computer\HKEY_CURRENT_USER\" Then
                 CurrentUser = True
             Else
                 CurrentUser = False
@@ -101,12 +101,12 @@ Partial Public Class frmMain
                 SaveSettingString(Registry.CurrentUser, RegLoc, "URLUpdateInfo", lbUpdateInfo.Text, ModReg.SaveStringType.REG_SZ)
             Else
 
-                SaveSettingString(Registry.CurrentUser, RegLoc, "DisplayIcon", IconFile, ModReg.SaveStringType.REG_SZ)
-                SaveSettingString(Registry.CurrentUser, RegLoc, "InstallDate", TextBox3.Text, ModReg.SaveStringType.REG_SZ)
-                SaveSettingString(Registry.CurrentUser, RegLoc, "EstimatedSize", TextBox4.Text, ModReg.SaveStringType.REG_SZ)
-                SaveSettingString(Registry.CurrentUser, RegLoc, "Publisher", lbPublisher.Text, ModReg.SaveStringType.REG_SZ)
-                SaveSettingString(Registry.CurrentUser, RegLoc, "HelpLink", lbHelpLink.Text, ModReg.SaveStringType.REG_SZ)
-                SaveSettingString(Registry.CurrentUser, RegLoc, "URLUpdateInfo", lbUpdateInfo.Text, ModReg.SaveStringType.REG_SZ)
+                SaveSettingString(Registry.LocalMachine, RegLoc, "DisplayIcon", IconFile, ModReg.SaveStringType.REG_SZ)
+                SaveSettingString(Registry.LocalMachine, RegLoc, "InstallDate", TextBox3.Text, ModReg.SaveStringType.REG_SZ)
+                SaveSettingString(Registry.LocalMachine, RegLoc, "EstimatedSize", TextBox4.Text, ModReg.SaveStringType.REG_SZ)
+                SaveSettingString(Registry.LocalMachine, RegLoc, "Publisher", lbPublisher.Text, ModReg.SaveStringType.REG_SZ)
+                SaveSettingString(Registry.LocalMachine, RegLoc, "HelpLink", lbHelpLink.Text, ModReg.SaveStringType.REG_SZ)
+                SaveSettingString(Registry.LocalMachine, RegLoc, "URLUpdateInfo", lbUpdateInfo.Text, ModReg.SaveStringType.REG_SZ)
             End If
 
             MsgBox("Registry update completed.", MsgBoxStyle.Information)

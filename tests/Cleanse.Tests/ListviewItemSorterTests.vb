@@ -19,6 +19,7 @@ Public Class ListviewItemSorterTests
         Dim List As New ListView
         List.Items.Add(New ListViewItem({"b", "10", "25/12/2020"}))
         List.Items.Add(New ListViewItem({"a", "9.5", "01/02/2021"}))
+        List.Items.Add(New ListViewItem({"c", "", "NOT AVAILABLE"}))
         Dim Sorter As New ListviewItemSorterClass
         Assert.Equal(ListViewColumnType.Text, Sorter.DetectColumnType(List, 0))
         Assert.Equal(ListViewColumnType.Numeric, Sorter.DetectColumnType(List, 1))

@@ -118,3 +118,17 @@ Public Class UninstallEntries
         Next
     End Sub
 End Class
+
+Public Module Waiting
+    ''' <summary>
+    ''' Lets the UI thread handle its messages until the condition holds or the seconds pass.
+    ''' </summary>
+    Public Function Until(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Integer = 10) As Boolean
+        Dim Limit = Date.Now.AddSeconds(Seconds)
+        Do Until Condition() OrElse Date.Now > Limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return Condition()
+    End Function
+End Module

@@ -1,0 +1,204 @@
+Public Class UninstallerTests
+    Private Shared Function Row(ByVal Main As frmMain, ByVal Name As String) As ListViewItem
+        Return Main.lvwPathFiles.Items.Cast(Of ListViewItem).FirstOrDefault(Function(R) R.Text = Name)
+    End Function
+
+    Private Shared Function Names(ByVal List As ListView) As List(Of String)
+        Return List.Items.Cast(Of ListViewItem).Select(Function(R) R.Text).ToList()
+    End Function
+
+    <Fact>
+    Public Sub EachTabAndRefreshListsWhatItsLoaderSelects()
+        Using Entries As New UninstallEntries
+            Entries.Add(Registry.LocalMachine, "CleanseTestAlpha", "DisplayName", "Cleanse Test Alpha", "UninstallString", "/bin/true")
+            Entries.Add(Registry.LocalMachine, "CleanseTestHotfix", "DisplayName", "Cleanse Test Hotfix KB1", "UninstallString", "/bin/true")
+            Entries.Add(Registry.CurrentUser, "CleanseTestSystem", "DisplayName", "Cleanse Test System", "UninstallString", "/bin/true", "SystemComponent", 1)
+            Entries.Add(Registry.CurrentUser, "CleanseTestBroken", "DisplayName", "Cleanse Test Broken", "UninstallString", """/nowhere/uninst.exe"" /S")
+            Ui.Run(Sub()
+                       Dim Main = Ui.MainWindow()
+                       Dim Expect = Sub(Tab As Integer, Listed As String, Left As String)
+                                        Main.TabControl1.SelectedIndex = Tab
+                                        Ui.Click(Main.TabControl1)
+                                        Assert.Contains(Listed, Names(Main.lvwPathFiles))
+                                        Assert.DoesNotContain(Left, Names(Main.lvwPathFiles))
+                                        Assert.Equal(CStr(Main.lvwPathFiles.Items.Count), Main.Label6.Text)
+                                    End Sub
+                       Expect(2, "Cleanse Test Hotfix KB1", "Cleanse Test Alpha")
+                       Expect(3, "Cleanse Test Broken", "Cleanse Test Alpha")
+                       Expect(4, "Cleanse Test System", "Cleanse Test Alpha")
+                       Expect(0, "Cleanse Test Alpha", "Cleanse Test System")
+                       Main.TabControl1.SelectedIndex = 0
+                       Main.ActionButtonElement3.PerformClick()
+                       Assert.Contains("Cleanse Test System", Names(Main.lvwPathFiles))
+                       Main.lvwPathFiles.Items.Clear()
+                       Main.RefreshViewToolStripMenuItem.PerformClick()
+                       Assert.Contains("Cleanse Test Hotfix KB1", Names(Main.lvwPathFiles))
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SelectingARowShowsItsDetailsAndKeepsTheFolderSize()
+        Dim Folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "CleanseTestFolder")).FullName
+        File.WriteAllBytes(Path.Combine(Folder, "data.bin"), New Byte(2499) {})
+        Using Entries As New UninstallEntries
+            Entries.Add(Registry.CurrentUser, "CleanseTestAlpha", "DisplayName", "Cleanse Test Alpha", "UninstallString", "/bin/true", "Publisher", "Alpha Ltd",
+                        "HelpLink", "http://help.example", "InstallDate", "20240115", "InstallLocation", Folder)
+            Entries.Add(Registry.CurrentUser, "CleanseTestBeta", "DisplayName", "Cleanse Test Beta", "UninstallString", "/bin/true")
+            Ui.Run(Sub()
+                       Dim Main = Ui.MainWindow()
+                       Main.ActionButtonElement3.PerformClick()
+                       Row(Main, "Cleanse Test Beta").Selected = True
+                       Assert.Equal("NOT AVAILABLE", Main.TextBox4.Text)
+                       Row(Main, "Cleanse Test Alpha").Selected = True
+                       Assert.Equal("Cleanse Test Alpha", Main.lbDisplayName.Text)
+                       Assert.Equal("Alpha Ltd", Main.lbPublisher.Text)
+                       Assert.Equal("http://help.example", Main.lbHelpLink.Text)
+                       Assert.Equal("NOT AVAILABLE", Main.lbUpdateInfo.Text)
+                       Assert.Equal("15/01/2024", Main.TextBox3.Text)
+                       Assert.True(Waiting.Until(Function() Main.TextBox4.Text = "2.5 KB"), Main.TextBox4.Text)
+                       Assert.Equal("2.5 KB", Registry.CurrentUser.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha").GetValue("DirectorySize"))
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SearchListsNamesBeginningWithTheText()
+        Using Entries As New UninstallEntries
+            Entries.Add(Registry.CurrentUser, "CleanseTestAlpha", "DisplayName", "Cleanse Test Alpha", "UninstallString", "/bin/true", "Publisher", "Alpha Ltd")
+            Entries.Add(Registry.CurrentUser, "CleanseTestBeta", "DisplayName", "Cleanse Test Beta", "UninstallString", "/bin/true")
+            Ui.Run(Sub()
+                       Dim Main = Ui.MainWindow()
+                       Main.ActionButtonElement3.PerformClick()
+                       Main.ActionButtonElement10.PerformClick()
+                       Assert.True(Main.SearchtxtBox.Visible)
+                       Main.SearchtxtBox.Text = "cleanse test a"
+                       Assert.Equal({"Cleanse Test Alpha"}, Names(Main.lvwPathFiles2))
+                       Main.lvwPathFiles2.Items(0).Selected = True
+                       Assert.Equal("Alpha Ltd", Main.lbPublisher.Text)
+                       Main.Button5.PerformClick()
+                       Assert.Empty(Main.lvwPathFiles2.Items)
+                       Assert.Equal("", Main.SearchtxtBox.Text)
+                       Main.Button6.PerformClick()
+                       Assert.False(Main.SearchtxtBox.Visible)
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HeaderClickSortsDatesAsDatesAndAgainReverses()
+        Using Entries As New UninstallEntries
+            Entries.Add(Registry.CurrentUser, "CleanseTestA", "DisplayName", "Cleanse Test A", "UninstallString", "/bin/true", "InstallDate", "20240301")
+            Entries.Add(Registry.CurrentUser, "CleanseTestB", "DisplayName", "Cleanse Test B", "UninstallString", "/bin/true", "InstallDate", "20231225")
+            Entries.Add(Registry.CurrentUser, "CleanseTestC", "DisplayName", "Cleanse Test C", "UninstallString", "/bin/true", "InstallDate", "20240105")
+            Ui.Run(Sub()
+                       Dim Main = Ui.MainWindow()
+                       Main.ActionButtonElement3.PerformClick()
+                       For Each Other In Main.lvwPathFiles.Items.Cast(Of ListViewItem).Where(Function(R) Not R.Text.StartsWith("Cleanse Test")).ToList()
+                           Other.Remove()
+                       Next
+                       Dim HeaderClick = Sub() GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main.lvwPathFiles, {New ColumnClickEventArgs(9)})
+                       HeaderClick()
+                       Assert.Equal({"Cleanse Test B", "Cleanse Test C", "Cleanse Test A"}, Names(Main.lvwPathFiles))
+                       HeaderClick()
+                       Assert.Equal({"Cleanse Test A", "Cleanse Test C", "Cleanse Test B"}, Names(Main.lvwPathFiles))
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditedInfoIsSavedToTheEntrysOwnKey()
+        Using Entries As New UninstallEntries
+            Entries.Add(Registry.LocalMachine, "CleanseTestAlpha", "DisplayName", "Cleanse Test Alpha", "UninstallString", "/bin/true", "Publisher", "Alpha Ltd")
+            Entries.Add(Registry.LocalMachine, "CleanseTestBeta", "DisplayName", "Cleanse Test Beta", "UninstallString", "/bin/true")
+            Ui.Run(Sub()
+                       Dim Main = Ui.MainWindow()
+                       Main.ActionButtonElement3.PerformClick()
+                       Row(Main, "Cleanse Test Alpha").Selected = True
+                       Main.Button3.PerformClick()
+                       Main.lbPublisher.Text = "Omega Ltd"
+                       Main.TextBox3.Text = "01/02/2023"
+                       Ui.Answer("OK")
+                       Main.Button2.PerformClick()
+                       Using Key = Registry.LocalMachine.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha")
+                           Assert.Equal("Omega Ltd", Key.GetValue("Publisher"))
+                           Assert.Equal("01/02/2023", Key.GetValue("InstallDate"))
+                       End Using
+                       Assert.Null(Registry.CurrentUser.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha"))
+                       Assert.Equal("Omega Ltd", Row(Main, "Cleanse Test Alpha").SubItems(4).Text)
+                       Row(Main, "Cleanse Test Alpha").Selected = True
+                       Main.Button3.PerformClick()
+                       Main.lbPublisher.Text = "Sigma Ltd"
+                       Ui.Answer("Yes", "OK")
+                       Main.Close()
+                       Assert.Equal("Sigma Ltd", Registry.LocalMachine.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha").GetValue("Publisher"))
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRemovesTheEntrysKeyAfterYesOnly()
+        Using Entries As New UninstallEntries
+            Entries.Add(Registry.LocalMachine, "CleanseTestAlpha", "DisplayName", "Cleanse Test Alpha", "UninstallString", "/bin/true")
+            Ui.Run(Sub()
+                       Dim Main = Ui.MainWindow()
+                       Main.ActionButtonElement3.PerformClick()
+                       Row(Main, "Cleanse Test Alpha").Selected = True
+                       Ui.Answer("No")
+                       Main.ActionButtonElement9.PerformClick()
+                       Assert.NotNull(Row(Main, "Cleanse Test Alpha"))
+                       Ui.Answer("Yes")
+                       Main.ActionButtonElement9.PerformClick()
+                       Assert.Null(Row(Main, "Cleanse Test Alpha"))
+                       Assert.Null(Registry.LocalMachine.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha"))
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ViewsAndTheDetailsPanelAsLeftAtTheLastClose()
+        Ui.Run(Sub()
+                   Dim Main = Ui.MainWindow()
+                   Main.RadMenuItem5.PerformClick()
+                   Assert.Equal(View.LargeIcon, Main.lvwPathFiles.View)
+                   Main.RadMenuItem6.PerformClick()
+                   Assert.Equal(View.Details, Main.lvwPathFiles.View)
+                   Dim Hidden = Main.SplitContainer1.Panel2Collapsed
+                   Main.Button4.PerformClick()
+                   Assert.Equal(Not Hidden, Main.SplitContainer1.Panel2Collapsed)
+                   Assert.Equal(Not Hidden, Main.RadMenuItem7.IsChecked)
+                   Main.RadMenuItem7.PerformClick()
+                   Ui.Click(Main.PictureBox3)
+                   Assert.Equal(Not Hidden, Main.SplitContainer1.Panel2Collapsed)
+                   Main.Close()
+                   Main = Ui.MainWindow()
+                   Assert.Equal(Not Hidden, Main.SplitContainer1.Panel2Collapsed)
+                   Assert.Equal(Not Hidden, Main.RadMenuItem7.IsChecked)
+                   Main.Button4.PerformClick()
+                   Main.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ADroppedShortcutShowsItsProgramAndOffersTheWizard()
+        Using Entries As New UninstallEntries
+            Entries.Add(Registry.CurrentUser, "CleanseTestAlpha", "DisplayName", "Cleanse Test Alpha", "UninstallString", "/bin/true", "Publisher", "Alpha Ltd")
+            Ui.Run(Sub()
+                       Ui.CloseMainWindow()
+                       Splash.DragAndDrop = """" & Application.ExecutablePath & """ ""C:\Links\Cleanse Test Alpha.lnk"""
+                       Try
+                           Dim Main = Ui.MainWindow()
+                           Assert.Equal("Alpha Ltd", Main.lbPublisher.Text)
+                           Dim Offer = Global.Cleanse.My.MyProject.Forms.Dialog1
+                           Assert.True(Offer.Visible)
+                           Offer.OK_Button.PerformClick()
+                           Assert.True(Global.Cleanse.My.MyProject.Forms.wizard.Visible)
+                           Assert.False(Main.Visible)
+                           Global.Cleanse.My.MyProject.Forms.wizard.Close()
+                       Finally
+                           Splash.DragAndDrop = ""
+                       End Try
+                   End Sub)
+        End Using
+    End Sub
+End Class
