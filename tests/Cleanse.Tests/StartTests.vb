@@ -10,6 +10,7 @@ Public Class StartTests
             Ui.Run(Sub()
                        Dim Main = Ui.MainWindow()
                        Dim Names = Function() Main.lvwPathFiles.Items.Cast(Of ListViewItem).Select(Function(R) R.Text).ToList()
+                       Assert.Equal("Program Name", Main.ColumnHeader1.Text)
                        Dim Alpha = Main.lvwPathFiles.Items.Cast(Of ListViewItem).Single(Function(R) R.Text = "Cleanse Test Alpha")
                        Assert.Equal("1.0", Alpha.SubItems(3).Text)
                        Assert.Equal("Alpha Ltd", Alpha.SubItems(4).Text)
