@@ -1,0 +1,82 @@
+Public Class WizardTests
+    Private Shared Sub Settings(ByVal ParamArray NamesAndValues As String())
+        Using Key = Registry.CurrentUser.CreateSubKey("SOFTWARE\Cleanse")
+            For i = 0 To NamesAndValues.Length - 1 Step 2
+                Key.SetValue(NamesAndValues(i), NamesAndValues(i + 1))
+            Next
+        End Using
+    End Sub
+
+    Private Shared Function Folder(ByVal Name As String) As String
+        Dim Made = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Name, "sub")).Parent.FullName
+        File.WriteAllText(Path.Combine(Made, "sub", "data.txt"), "data")
+        Return Made
+    End Function
+
+    <Fact>
+    Public Sub WizardRunsTheUninstallerAndRemovesKeysFilesAndEntryWithARegBackup()
+        Dim InstallFolder = Folder("CleanseTestWizard")
+        Dim Marker = Path.Combine(Path.GetTempPath(), "cleanse-test-uninstalled")
+        File.Delete(Marker)
+        Registry.CurrentUser.CreateSubKey("Software\CleanseTestWizard\Options").SetValue("Colour", "blue")
+        Settings("Respoint", "0", "AutoCheck", "0", "QuickScan", "0", "BackReg", "1", "BackFiles", "0", "DontAsk", "0")
+        Dim BackupFolder = Path.Combine(Environment.CurrentDirectory, "Backups", "Cleanse Test Wizard")
+        If Directory.Exists(BackupFolder) Then Directory.Delete(BackupFolder, True)
+        Using Entries As New UninstallEntries
+            Entries.Add(Registry.CurrentUser, "CleanseTestWizard", "DisplayName", "Cleanse Test Wizard", "UninstallString", "touch " & Marker, "InstallLocation", InstallFolder)
+            Ui.Run(Sub()
+                       Dim Main = Ui.MainWindow()
+                       Main.ActionButtonElement3.PerformClick()
+                       Main.lvwPathFiles.Items.Cast(Of ListViewItem).Single(Function(R) R.Text = "Cleanse Test Wizard").Selected = True
+                       Main.Button1.PerformClick()
+                       Dim Wizard = Global.Cleanse.My.MyProject.Forms.wizard
+                       Assert.True(Wizard.Visible)
+                       Wizard.cmdNext.PerformClick()
+                       Assert.True(Waiting.Until(Function() File.Exists(Marker)))
+                       Wizard.cmdNext.PerformClick()
+                       Dim Keys = Wizard.LV.Items.Cast(Of ListViewItem).Select(Function(R) R.SubItems(1).Text.ToLower).ToList()
+                       Assert.Contains("software\cleansetestwizard", Keys)
+                       Assert.Contains(InstallFolder, Wizard.Fileslv.Items.Cast(Of ListViewItem).Select(Function(R) R.Text))
+                       Wizard.cmdNext.PerformClick()
+                       Assert.True(Wizard.RegPanel.Visible)
+                       Wizard.cmdNext.PerformClick()
+                       Dim Confirm = Global.Cleanse.My.MyProject.Forms.YesNo
+                       Assert.True(Confirm.Visible)
+                       Confirm.Continuebtn.PerformClick()
+                       Wizard.cmdNext.PerformClick()
+                       Assert.False(Wizard.Visible)
+                       Assert.DoesNotContain("Cleanse Test Wizard", Main.lvwPathFiles.Items.Cast(Of ListViewItem).Select(Function(R) R.Text))
+                   End Sub)
+            Assert.Null(Registry.CurrentUser.OpenSubKey("Software\CleanseTestWizard"))
+            Assert.Null(Registry.CurrentUser.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestWizard"))
+            Assert.False(Directory.Exists(InstallFolder))
+            Dim Backups = Directory.GetFiles(BackupFolder, "*.reg").Select(Function(F) File.ReadAllText(F)).ToList()
+            Assert.Contains(Backups, Function(B) B.Contains("""Colour""=""blue"""))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ForcedUninstallSearchesTheTypedFolderForTheTypedName()
+        Dim SearchFolder = Folder("CleanseTestForced")
+        File.WriteAllText(Path.Combine(SearchFolder, "sub", "OrphanTool.cfg"), "left behind")
+        File.WriteAllText(Path.Combine(SearchFolder, "keep.txt"), "keep")
+        Settings("Respoint", "0", "AutoCheck", "0", "BackReg", "0", "BackFiles", "0", "DontAsk", "1")
+        Ui.Run(Sub()
+                   Dim Main = Ui.MainWindow()
+                   Main.RadMenuItem23.PerformClick()
+                   Dim Wizard = Global.Cleanse.My.MyProject.Forms.wizard
+                   Wizard.Filetxt.Text = "OrphanTool"
+                   Ui.Answer("OK")
+                   Wizard.cmdNext.PerformClick()
+                   Assert.Equal(1, Wizard.WizNext)
+                   Wizard.Dirtxt.Text = SearchFolder
+                   Wizard.cmdNext.PerformClick()
+                   Assert.Equal({Path.Combine(SearchFolder, "sub", "OrphanTool.cfg")}, Wizard.Fileslv.Items.Cast(Of ListViewItem).Select(Function(R) R.Text))
+                   Wizard.cmdNext.PerformClick()
+                   Wizard.cmdNext.PerformClick()
+                   Wizard.cmdNext.PerformClick()
+               End Sub)
+        Assert.False(File.Exists(Path.Combine(SearchFolder, "sub", "OrphanTool.cfg")))
+        Assert.True(File.Exists(Path.Combine(SearchFolder, "keep.txt")))
+    End Sub
+End Class
