@@ -780,7 +780,7 @@ Public Class wizard
 
 
                 If Installedfolder <> "" Then
-                    Me.Fileslv.Items.Add(Installedfolder).Checked = True
+                    Me.Fileslv.Items.Add(Installedfolder)
                     FilesCount = FilesCount + 1
                 End If
 

@@ -80,17 +80,14 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' The main window as the program makes it, loaded.
+    ''' A new main window as the program makes it, loaded; the one before is closed.
     ''' </summary>
     Public Function MainWindow() As frmMain
+        If Global.Cleanse.My.MyProject.Forms.m_frmMain IsNot Nothing Then Global.Cleanse.My.MyProject.Forms.m_frmMain.Dispose()
         Dim Main = Global.Cleanse.My.MyProject.Forms.frmMain
-        If Not Main.Visible Then Main.Show()
+        Main.Show()
         Return Main
     End Function
-
-    Public Sub CloseMainWindow()
-        Global.Cleanse.My.MyProject.Forms.frmMain.Dispose()
-    End Sub
 End Module
 
 ''' <summary>

@@ -184,7 +184,6 @@ Public Class UninstallerTests
         Using Entries As New UninstallEntries
             Entries.Add(Registry.CurrentUser, "CleanseTestAlpha", "DisplayName", "Cleanse Test Alpha", "UninstallString", "/bin/true", "Publisher", "Alpha Ltd")
             Ui.Run(Sub()
-                       Ui.CloseMainWindow()
                        Splash.DragAndDrop = """" & Application.ExecutablePath & """ ""C:\Links\Cleanse Test Alpha.lnk"""
                        Try
                            Dim Main = Ui.MainWindow()

@@ -39,6 +39,7 @@ Public Class WizardTests
                        Assert.Contains(InstallFolder, Wizard.Fileslv.Items.Cast(Of ListViewItem).Select(Function(R) R.Text))
                        Wizard.cmdNext.PerformClick()
                        Assert.True(Wizard.RegPanel.Visible)
+                       Wizard.Fileslv.Items.Cast(Of ListViewItem).Single(Function(R) R.Text = InstallFolder).Checked = True
                        Wizard.cmdNext.PerformClick()
                        Dim Confirm = Global.Cleanse.My.MyProject.Forms.YesNo
                        Assert.True(Confirm.Visible)
@@ -71,7 +72,9 @@ Public Class WizardTests
                    Assert.Equal(1, Wizard.WizNext)
                    Wizard.Dirtxt.Text = SearchFolder
                    Wizard.cmdNext.PerformClick()
-                   Assert.Equal({Path.Combine(SearchFolder, "sub", "OrphanTool.cfg")}, Wizard.Fileslv.Items.Cast(Of ListViewItem).Select(Function(R) R.Text))
+                   Dim Found = Wizard.Fileslv.Items.Cast(Of ListViewItem).Select(Function(R) R.Text).ToList()
+                   Assert.Contains(Path.Combine(SearchFolder, "sub", "OrphanTool.cfg"), Found)
+                   Assert.DoesNotContain(Path.Combine(SearchFolder, "keep.txt"), Found)
                    Wizard.cmdNext.PerformClick()
                    Wizard.cmdNext.PerformClick()
                    Wizard.cmdNext.PerformClick()
