@@ -17,13 +17,14 @@ Public Module ModReg
 
     ''' <summary>
     ''' Splits "My Computer\HKEY_LOCAL_MACHINE\SOFTWARE\X\" into Registry.LocalMachine and
-    ''' "SOFTWARE\X\". The "My Computer\" prefix may be left out.
+    ''' "SOFTWARE\X". The "My Computer\" prefix may be left out. The path comes back without a
+    ''' trailing backslash, which Mono's registry would take for one more, empty, key name.
     ''' </summary>
     Public Sub GetRootKeyAndPath(ByVal FullPath As String, ByRef RootKey As RegistryKey, ByRef strPath As String)
         If FullPath.StartsWith("My Computer\", StringComparison.OrdinalIgnoreCase) Then FullPath = FullPath.Substring(12)
         Dim Slash As Integer = FullPath.IndexOf("\")
         Dim Hive As String = If(Slash < 0, FullPath, FullPath.Substring(0, Slash))
-        strPath = If(Slash < 0, "", FullPath.Substring(Slash + 1))
+        strPath = If(Slash < 0, "", RemoveBackSlash(FullPath.Substring(Slash + 1)))
         Select Case UCase(Hive)
             Case "HKEY_CLASSES_ROOT" : RootKey = Registry.ClassesRoot
             Case "HKEY_CURRENT_USER" : RootKey = Registry.CurrentUser

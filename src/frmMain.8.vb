@@ -103,20 +103,20 @@ Partial Public Class frmMain
                 lvsi.Text = ModReg.GetSettingString(Registry.CurrentUser, vall, names(index), False)
                 item.SubItems.Add(lvsi)
                 item.SubItems.Add(vall)
-                If InStr(vall, "CURRENT") Then
+                If InStr(vall, "CURRENT", CompareMethod.Text) Then
                     tol = "HKEY_CURRENT_USER\"
                     Dim toli As ListViewGroup
                     ' Group 0 holds current-user entries and group 1 the machine and HKEY_USER
                     ' entries, so the list must have at least two groups.
                     toli = startList.Groups.Item(0)
                     item.Group = toli
-                ElseIf InStr(vall, "LOCAL_MACHINE") Then
+                ElseIf InStr(vall, "LOCAL_MACHINE", CompareMethod.Text) Then
                     tol = "HKEY_LOCAL_MACHINE\"
                     Dim toli As ListViewGroup
                     toli = startList.Groups.Item(1)
                     item.Group = toli
 
-                ElseIf InStr(vall, "HKEY_USER") Then
+                ElseIf InStr(vall, "HKEY_USER", CompareMethod.Text) Then
                     tol = "HKEY_USER\"
                     Dim toli As ListViewGroup
                     toli = startList.Groups.Item(1)

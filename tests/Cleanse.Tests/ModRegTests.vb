@@ -10,7 +10,7 @@ Public Class ModRegTests
         Dim RootKey As RegistryKey = Nothing, Path As String = ""
         ModReg.GetRootKeyAndPath("My Computer\HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\", RootKey, Path)
         Assert.Same(Registry.LocalMachine, RootKey)
-        Assert.Equal("SOFTWARE\Microsoft\Windows\", Path)
+        Assert.Equal("SOFTWARE\Microsoft\Windows", Path)
         ModReg.GetRootKeyAndPath("HKEY_CURRENT_USER\Software\X", RootKey, Path)
         Assert.Same(Registry.CurrentUser, RootKey)
         Assert.Equal("Software\X", Path)
