@@ -233,7 +233,7 @@ Partial Public Class frmMain
         DirList.Items.Clear()
         'Get the name of the subkeys (sections) in the registry.
 
-        ModReg.GetRootKeyAndPath("My Computer\HKEY_LOCAL_MACHINE\SOFTWARE\Drasara\SkipDir\", CurrentKey, BaseString)
+        ModReg.GetRootKeyAndPath("My Computer\HKEY_CURRENT_USER\SOFTWARE\Drasara\SkipDir\", CurrentKey, BaseString)
         strAllKeys = ModReg.GetAllKeys(CurrentKey, BaseString)
         Dim strData As String
         Dim ITEM As ListViewItem
@@ -244,7 +244,7 @@ Partial Public Class frmMain
 
                 ' Each subkey under SkipDir holds one folder in its DirToFilter value; empty
                 ' values are ignored, and the rest become SearchDrive's skip list.
-                ModReg.GetRootKeyAndPath("My Computer\HKEY_LOCAL_MACHINE\SOFTWARE\Drasara\SkipDir\" + strAllKeys(counter), CurrentKey, BaseString)
+                ModReg.GetRootKeyAndPath("My Computer\HKEY_CURRENT_USER\SOFTWARE\Drasara\SkipDir\" + strAllKeys(counter), CurrentKey, BaseString)
                 strData = ModReg.GetSettingString(CurrentKey, BaseString, "DirToFilter", False)
                 If strData <> "" Then
                     ITEM = DirList.Items.Add(strData)

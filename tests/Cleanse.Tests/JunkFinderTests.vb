@@ -1,0 +1,40 @@
+Public Class JunkFinderTests
+    <Fact>
+    Public Sub ScanListsTmpBakAndEmptyFilesOutsideSkipFoldersAndCleaningDeletesThem()
+        Dim Drive = Path.Combine(Environment.CurrentDirectory, "T:")
+        If Directory.Exists(Drive) Then Directory.Delete(Drive, True)
+        Dim Skipped = Directory.CreateDirectory(Path.Combine(Drive, "skipme")).FullName
+        Dim Work = Directory.CreateDirectory(Path.Combine(Drive, "work")).FullName
+        File.WriteAllText(Path.Combine(Work, "a.tmp"), "12345")
+        File.WriteAllText(Path.Combine(Work, "b.bak"), "1234567890")
+        File.WriteAllText(Path.Combine(Work, "empty.txt"), "")
+        File.WriteAllText(Path.Combine(Work, "keep.txt"), "keep")
+        File.WriteAllText(Path.Combine(Skipped, "c.tmp"), "skipped")
+        Registry.CurrentUser.CreateSubKey("SOFTWARE\Drasara\SkipDir\1").SetValue("DirToFilter", Skipped)
+        Try
+            Ui.Run(Sub()
+                       Dim Main = Ui.MainWindow()
+                       Main.TabItem3.PerformClick()
+                       Assert.True(Main.JunkPanel.Visible)
+                       Assert.Equal("T:\", Main.DriveLst.Items(0).Text)
+                       Assert.True(Main.DriveLst.Items(0).Checked)
+                       Assert.Contains(Skipped, Main.DirList.Items.Cast(Of ListViewItem).Select(Function(R) R.Text))
+                       Main.ActionButtonElement20.PerformClick()
+                       Dim Found = Main.FilesList.Items.Cast(Of ListViewItem).ToDictionary(Function(R) IO.Path.GetFileName(R.Text), Function(R) R.SubItems(1).Text)
+                       Assert.Equal({"a.tmp", "b.bak", "empty.txt"}, Found.Keys.OrderBy(Function(K) K))
+                       Assert.Equal("10 bytes", Found("b.bak"))
+                       Ui.Answer("OK")
+                       Main.ActionButtonElement24.PerformClick()
+                       Assert.Equal("15 bytes Where reclaimed from your hard drive.", Main.FilesList.Items(0).Text)
+                   End Sub)
+            Assert.False(File.Exists(Path.Combine(Work, "a.tmp")))
+            Assert.False(File.Exists(Path.Combine(Work, "b.bak")))
+            Assert.False(File.Exists(Path.Combine(Work, "empty.txt")))
+            Assert.True(File.Exists(Path.Combine(Work, "keep.txt")))
+            Assert.True(File.Exists(Path.Combine(Skipped, "c.tmp")))
+        Finally
+            Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\Drasara", False)
+            Directory.Delete(Drive, True)
+        End Try
+    End Sub
+End Class
