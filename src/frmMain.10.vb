@@ -378,7 +378,7 @@ Partial Public Class frmMain
             ' branch runs and nothing is shredded.
             Select Case Metodo
                 Case Is = 0
-                    For Each ITEM As ListViewItem In .Items
+                    For Each ITEM As ListViewItem In .Items.Cast(Of ListViewItem).ToArray()
                         ' A new FreeDelete is created for every item, so the four handlers are
                         ' attached to each instance in turn.
                         Borrar = New FreeDelete(ITEM.Text)
@@ -413,7 +413,7 @@ Partial Public Class frmMain
                     Next
                     MsgBox(DF, MsgBoxStyle.Information)
                 Case Is = 3
-                    For Each ITEM As ListViewItem In .Items
+                    For Each ITEM As ListViewItem In .Items.Cast(Of ListViewItem).ToArray()
                         Borrar = New FreeDelete(ITEM.Text)
 
                         AddHandler Borrar.ErrorProceso, AddressOf ErrorProceso
@@ -442,7 +442,7 @@ Partial Public Class frmMain
                     Next
                     MsgBox(DF, MsgBoxStyle.Information)
                 Case Is = 7
-                    For Each ITEM As ListViewItem In .Items
+                    For Each ITEM As ListViewItem In .Items.Cast(Of ListViewItem).ToArray()
                         Borrar = New FreeDelete(ITEM.Text)
 
                         AddHandler Borrar.ErrorProceso, AddressOf ErrorProceso
@@ -479,7 +479,7 @@ Partial Public Class frmMain
                     End If
                     MsgBox(DF, MsgBoxStyle.Information)
                 Case Is = 11
-                    For Each ITEM As ListViewItem In .Items
+                    For Each ITEM As ListViewItem In .Items.Cast(Of ListViewItem).ToArray()
                         Borrar = New FreeDelete(ITEM.Text)
 
                         AddHandler Borrar.ErrorProceso, AddressOf ErrorProceso
