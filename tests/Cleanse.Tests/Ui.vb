@@ -11,7 +11,7 @@ Imports System.Reflection
 Public Module Ui
     Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
     Private UiThread As Thread
-    Private ReadOnly Answers As New Queue(Of String)
+    Private ReadOnly Answers As New List(Of String)
     Private AnswerTimer As System.Windows.Forms.Timer
 
     Public Sub Run(ByVal Body As Action)
@@ -45,7 +45,7 @@ Public Module Ui
     ''' </summary>
     Public Sub Answer(ByVal ParamArray ButtonTexts As String())
         For Each ButtonText In ButtonTexts
-            Answers.Enqueue(ButtonText)
+            Answers.Add(ButtonText)
         Next
         If AnswerTimer Is Nothing Then
             AnswerTimer = New System.Windows.Forms.Timer With {.Interval = 100}
@@ -54,15 +54,25 @@ Public Module Ui
         AnswerTimer.Start()
     End Sub
 
+    ''' <summary>
+    ''' An answer "file:PATH" types the path into a file dialog and presses its Save or Open button.
+    ''' </summary>
     Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs)
         If Answers.Count = 0 Then AnswerTimer.Stop() : Return
         Dim Dialog As Form = Application.OpenForms(Application.OpenForms.Count - 1)
         If Not Dialog.Modal Then Return
-        Dim Wanted = Answers.Peek()
+        Dim Wanted = Answers(0)
+        If Wanted.StartsWith("file:") Then
+            Dim NameBox = AllControls(Dialog).OfType(Of ComboBox).FirstOrDefault(Function(C) C.DropDownStyle = ComboBoxStyle.DropDown)
+            If NameBox Is Nothing Then Return
+            NameBox.Text = Wanted.Substring(5)
+            Wanted = AllControls(Dialog).OfType(Of Button).Select(Function(B) B.Text.Replace("&", "")).First(Function(T) T = "Save" Or T = "Open")
+            Answers(0) = Wanted
+        End If
         For Each Found In AllControls(Dialog).OfType(Of Button)()
             If Found.Text.Replace("&", "") = Wanted Then
-                Answers.Dequeue()
-                Found.PerformClick()
+                Answers.RemoveAt(0)
+                Dialog.BeginInvoke(New MethodInvoker(AddressOf Found.PerformClick))
                 Return
             End If
         Next
