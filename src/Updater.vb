@@ -23,12 +23,12 @@ Public Class Updater
         frmMain.ManualCheck = False
         If Newest Is Nothing Then
             Label1.Text = "The update server could not be reached. Please try again later."
-        ElseIf Newest > New Version(Application.ProductVersion) Then
-            Label1.Text = "Version " & Newest.ToString & " is available; you have version " & Application.ProductVersion & "."
+        ElseIf Newest > My.Application.Info.Version Then
+            Label1.Text = "Version " & Newest.ToString & " is available; you have version " & My.Application.Info.Version.ToString(3) & "."
             Download.Enabled = True
             Return
         Else
-            Label1.Text = "You have the latest version, " & Application.ProductVersion & "."
+            Label1.Text = "You have the latest version, " & My.Application.Info.Version.ToString(3) & "."
         End If
         If AtStart Then Me.Close()
     End Sub

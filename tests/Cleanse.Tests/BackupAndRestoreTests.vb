@@ -3,17 +3,6 @@ Imports System.Runtime.InteropServices
 Public Class BackupAndRestoreTests
     Private Const TestKey As String = "Software\CleanseTests\RegBackup"
 
-    ''' <summary>
-    ''' The stand-ins of stubs/bin come first on PATH, as the start command puts them.
-    ''' </summary>
-    Private Shared Sub StandInsOnPath()
-        Dim Folder As New DirectoryInfo(Environment.CurrentDirectory)
-        Do Until Directory.Exists(Path.Combine(Folder.FullName, "stubs", "bin"))
-            Folder = Folder.Parent
-        Loop
-        Environment.SetEnvironmentVariable("PATH", Path.Combine(Folder.FullName, "stubs", "bin") & ":" & Environment.GetEnvironmentVariable("PATH"))
-    End Sub
-
     Private Shared Sub SaveColour(ByVal Colour As String)
         Using Key = Registry.CurrentUser.CreateSubKey(TestKey)
             Key.SetValue("Colour", Colour)
@@ -23,7 +12,7 @@ Public Class BackupAndRestoreTests
 
     <Fact>
     Public Sub BackupRegistrySavesItAndRestoreRegistryBringsItBack()
-        StandInsOnPath()
+        Programs.StandInsOnPath()
         Dim BackupFile = Path.Combine(Path.GetTempPath(), "cleanse-test-backup.reg")
         File.Delete(BackupFile)
         Dim OnDisk = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".mono", "registry", "CurrentUser", "software", "cleansetests", "regbackup", "values.xml")

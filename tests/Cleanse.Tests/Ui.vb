@@ -13,6 +13,10 @@ Public Module Ui
     Private UiThread As Thread
     Private ReadOnly Answers As New List(Of String)
     Private AnswerTimer As System.Windows.Forms.Timer
+    ''' <summary>
+    ''' The messages of the message boxes answered, in turn.
+    ''' </summary>
+    Public ReadOnly Said As New List(Of String)
 
     Public Sub Run(ByVal Body As Action)
         If UiThread Is Nothing Then
@@ -33,6 +37,7 @@ Public Module Ui
                          Failure = ex
                      Finally
                          Answers.Clear()
+                         Said.Clear()
                          Done.Set()
                      End Try
                  End Sub)
@@ -72,6 +77,8 @@ Public Module Ui
         For Each Found In AllControls(Dialog).OfType(Of Button)()
             If Found.Text.Replace("&", "") = Wanted Then
                 Answers.RemoveAt(0)
+                Dim Message = Dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                If Message IsNot Nothing Then Said.Add(Message.GetValue(Dialog))
                 Dialog.BeginInvoke(New MethodInvoker(AddressOf Found.PerformClick))
                 Return
             End If
@@ -125,6 +132,33 @@ Public Class UninstallEntries
         Next
     End Sub
 End Class
+
+''' <summary>
+''' Programs the code starts, put first on PATH: the stand-ins of stubs/bin, or recorders that
+''' write what they were asked into a file.
+''' </summary>
+Public Module Programs
+    Public Sub StandInsOnPath()
+        Dim Folder As New DirectoryInfo(Environment.CurrentDirectory)
+        Do Until Directory.Exists(Path.Combine(Folder.FullName, "stubs", "bin"))
+            Folder = Folder.Parent
+        Loop
+        Environment.SetEnvironmentVariable("PATH", Path.Combine(Folder.FullName, "stubs", "bin") & ":" & Environment.GetEnvironmentVariable("PATH"))
+    End Sub
+
+    ''' <summary>
+    ''' Puts a program of this name first on PATH that writes its arguments into the file returned.
+    ''' </summary>
+    Public Function Recorder(ByVal Name As String) As String
+        Dim Folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "cleanse-test-bin")).FullName
+        Dim Record = Path.Combine(Folder, Name & ".txt")
+        File.Delete(Record)
+        File.WriteAllText(Path.Combine(Folder, Name), "#!/bin/sh" & vbLf & "echo ""$*"" >> '" & Record & "'" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(Folder, Name)).WaitForExit()
+        If Not Environment.GetEnvironmentVariable("PATH").StartsWith(Folder) Then Environment.SetEnvironmentVariable("PATH", Folder & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return Record
+    End Function
+End Module
 
 Public Module Waiting
     ''' <summary>
