@@ -1,12 +1,4 @@
 Public Class ToolsTests
-    Private Shared Sub Settings(ByVal ParamArray NamesAndValues As String())
-        Using Key = Registry.CurrentUser.CreateSubKey("SOFTWARE\Cleanse")
-            For i = 0 To NamesAndValues.Length - 1 Step 2
-                Key.SetValue(NamesAndValues(i), NamesAndValues(i + 1))
-            Next
-        End Using
-    End Sub
-
     Private Shared Function Setting(ByVal Name As String) As String
         Return Registry.CurrentUser.OpenSubKey("SOFTWARE\Cleanse").GetValue(Name)
     End Function
@@ -19,19 +11,23 @@ Public Class ToolsTests
 
     <Fact>
     Public Sub PreferencesShowAndSaveTheTwoSettings()
-        Settings("Updates", "1", "Respoint", "0")
-        Ui.Run(Sub()
-                   Dim Main = Ui.MainWindow()
-                   Main.RadButtonElement2.PerformClick()
-                   Dim Preferences = Global.Cleanse.My.MyProject.Forms.Pref
-                   Assert.True(Preferences.Updates.Checked)
-                   Assert.False(Preferences.Respoint.Checked)
-                   Preferences.Updates.Checked = False
-                   Preferences.Respoint.Checked = True
-                   Preferences.OK_Button.PerformClick()
-               End Sub)
-        Assert.Equal("0", Setting("Updates"))
-        Assert.Equal("1", Setting("Respoint"))
+        Ui.Settings("Updates", "1", "Respoint", "0")
+        Try
+            Ui.Run(Sub()
+                       Dim Main = Ui.MainWindow()
+                       Main.RadButtonElement2.PerformClick()
+                       Dim Preferences = Global.Cleanse.My.MyProject.Forms.Pref
+                       Assert.True(Preferences.Updates.Checked)
+                       Assert.False(Preferences.Respoint.Checked)
+                       Preferences.Updates.Checked = False
+                       Preferences.Respoint.Checked = True
+                       Preferences.OK_Button.PerformClick()
+                   End Sub)
+            Assert.Equal("0", Setting("Updates"))
+            Assert.Equal("1", Setting("Respoint"))
+        Finally
+            Ui.Settings("Updates", "0", "Respoint", "0")
+        End Try
     End Sub
 
     <Fact>
@@ -40,7 +36,7 @@ Public Class ToolsTests
             Ui.Run(Sub()
                        Dim Main = Ui.MainWindow()
                        Dim Check = Function(Address As String) As Updater
-                                       Settings("UpdateURL", Address)
+                                       Ui.Settings("UpdateURL", Address)
                                        Main.RadButtonElement1.PerformClick()
                                        Dim Shown = Global.Cleanse.My.MyProject.Forms.Updater
                                        Shown.Close()
@@ -54,16 +50,16 @@ Public Class ToolsTests
                        Assert.Contains("latest", Same.Label1.Text)
                        Dim Unreachable = Check("file:///nowhere/version.txt")
                        Assert.Contains("could not be reached", Unreachable.Label1.Text)
-                       Settings("Updates", "1", "UpdateURL", AnswerFile("7.0.9"))
+                       Ui.Settings("Updates", "1", "UpdateURL", AnswerFile("7.0.9"))
                        Main = Ui.MainWindow()
                        Assert.False(Global.Cleanse.My.MyProject.Forms.Updater.Visible)
-                       Settings("UpdateURL", AnswerFile("8.0"))
+                       Ui.Settings("UpdateURL", AnswerFile("8.0"))
                        Main = Ui.MainWindow()
                        Assert.True(Global.Cleanse.My.MyProject.Forms.Updater.Visible)
                        Global.Cleanse.My.MyProject.Forms.Updater.Close()
                    End Sub)
         Finally
-            Settings("Updates", "0", "UpdateURL", "")
+            Ui.Settings("Updates", "0", "UpdateURL", "")
         End Try
     End Sub
 
@@ -82,7 +78,7 @@ Public Class ToolsTests
 
     <Fact>
     Public Sub RegisterRefusesEmptyFieldsAndShowsTheLicenceServersRefusal()
-        Settings("RegisterURL", AnswerFile("REFUSED: this licence key is not valid."))
+        Ui.Settings("RegisterURL", AnswerFile("REFUSED: this licence key is not valid."))
         Ui.Run(Sub()
                    Dim Main = Ui.MainWindow()
                    Ui.Answer("Register", "OK", "Cancel")
@@ -95,7 +91,7 @@ Public Class ToolsTests
                    Main.RadMenuItem22.PerformClick()
                    Assert.Equal("Registration refused: REFUSED: this licence key is not valid.", Ui.Said(1))
                End Sub)
-        Settings("RegisterURL", "")
+        Ui.Settings("RegisterURL", "")
     End Sub
 
     <Fact>

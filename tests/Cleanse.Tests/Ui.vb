@@ -11,6 +11,7 @@ Imports System.Reflection
 Public Module Ui
     Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
     Private UiThread As Thread
+    Private Stuck As Boolean
     Private ReadOnly Answers As New List(Of String)
     Private AnswerTimer As System.Windows.Forms.Timer
     ''' <summary>
@@ -19,6 +20,7 @@ Public Module Ui
     Public ReadOnly Said As New List(Of String)
 
     Public Sub Run(ByVal Body As Action)
+        If Stuck Then Throw New InvalidOperationException("The UI thread is still held by an earlier test.")
         If UiThread Is Nothing Then
             UiThread = New Thread(Sub()
                                       For Each Item In Work.GetConsumingEnumerable()
@@ -38,11 +40,27 @@ Public Module Ui
                      Finally
                          Answers.Clear()
                          Said.Clear()
+                         CloseForms()
                          Done.Set()
                      End Try
                  End Sub)
-        Done.Wait()
+        If Not Done.Wait(TimeSpan.FromSeconds(90)) Then
+            Stuck = True
+            Throw New TimeoutException("The test body did not end; a dialog may be waiting for an answer.")
+        End If
         If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+    End Sub
+
+    ''' <summary>
+    ''' Disposes the program's forms after each test, so the next one starts anew and none is left
+    ''' to Mono's finalizers, which fail on a form when the test domain unloads.
+    ''' </summary>
+    Private Sub CloseForms()
+        Dim Forms = Global.Cleanse.My.MyProject.Forms
+        For Each Field In Forms.GetType().GetFields(BindingFlags.Public Or BindingFlags.Instance).Where(Function(F) F.Name.StartsWith("m_"))
+            Dim Made As Form = Field.GetValue(Forms)
+            If Made IsNot Nothing Then Made.Dispose()
+        Next
     End Sub
 
     ''' <summary>
@@ -97,6 +115,17 @@ Public Module Ui
     End Sub
 
     ''' <summary>
+    ''' Writes the program's settings under HKCU\SOFTWARE\Cleanse.
+    ''' </summary>
+    Public Sub Settings(ByVal ParamArray NamesAndValues As String())
+        Using Key = Registry.CurrentUser.CreateSubKey("SOFTWARE\Cleanse")
+            For i = 0 To NamesAndValues.Length - 1 Step 2
+                Key.SetValue(NamesAndValues(i), NamesAndValues(i + 1))
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' A new main window as the program makes it, loaded; the one before is closed.
     ''' </summary>
     Public Function MainWindow() As frmMain
@@ -116,7 +145,13 @@ Public Class UninstallEntries
     Public Const UninstallKey As String = "Software\Microsoft\Windows\CurrentVersion\Uninstall\"
     Private ReadOnly Made As New List(Of Tuple(Of RegistryKey, String))
 
+    ''' <summary>
+    ''' Makes the entry in the hive given; one of that name left in either hive by an interrupted run
+    ''' goes first.
+    ''' </summary>
     Public Function Add(ByVal Hive As RegistryKey, ByVal Name As String, ByVal ParamArray Values As Object()) As UninstallEntries
+        Registry.CurrentUser.DeleteSubKeyTree(UninstallKey & Name, False)
+        Registry.LocalMachine.DeleteSubKeyTree(UninstallKey & Name, False)
         Using Key = Hive.CreateSubKey(UninstallKey & Name)
             For i = 0 To Values.Length - 1 Step 2
                 Key.SetValue(Values(i), Values(i + 1))

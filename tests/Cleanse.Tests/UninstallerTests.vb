@@ -183,6 +183,7 @@ Public Class UninstallerTests
     Public Sub ADroppedShortcutShowsItsProgramAndOffersTheWizard()
         Using Entries As New UninstallEntries
             Entries.Add(Registry.CurrentUser, "CleanseTestAlpha", "DisplayName", "Cleanse Test Alpha", "UninstallString", "/bin/true", "Publisher", "Alpha Ltd")
+            Ui.Settings("Respoint", "0", "AutoCheck", "0")
             Ui.Run(Sub()
                        Splash.DragAndDrop = """" & Application.ExecutablePath & """ ""C:\Links\Cleanse Test Alpha.lnk"""
                        Try

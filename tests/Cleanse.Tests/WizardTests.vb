@@ -1,12 +1,4 @@
 Public Class WizardTests
-    Private Shared Sub Settings(ByVal ParamArray NamesAndValues As String())
-        Using Key = Registry.CurrentUser.CreateSubKey("SOFTWARE\Cleanse")
-            For i = 0 To NamesAndValues.Length - 1 Step 2
-                Key.SetValue(NamesAndValues(i), NamesAndValues(i + 1))
-            Next
-        End Using
-    End Sub
-
     Private Shared Function Folder(ByVal Name As String) As String
         Dim Made = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Name, "sub")).Parent.FullName
         File.WriteAllText(Path.Combine(Made, "sub", "data.txt"), "data")
@@ -19,7 +11,7 @@ Public Class WizardTests
         Dim Marker = Path.Combine(Path.GetTempPath(), "cleanse-test-uninstalled")
         File.Delete(Marker)
         Registry.CurrentUser.CreateSubKey("Software\CleanseTestWizard\Options").SetValue("Colour", "blue")
-        Settings("Respoint", "0", "AutoCheck", "0", "QuickScan", "0", "BackReg", "1", "BackFiles", "0", "DontAsk", "0")
+        Ui.Settings("Respoint", "0", "AutoCheck", "0", "QuickScan", "0", "BackReg", "1", "BackFiles", "0", "DontAsk", "0")
         Dim BackupFolder = Path.Combine(Environment.CurrentDirectory, "Backups", "Cleanse Test Wizard")
         If Directory.Exists(BackupFolder) Then Directory.Delete(BackupFolder, True)
         Using Entries As New UninstallEntries
@@ -61,7 +53,7 @@ Public Class WizardTests
         Dim SearchFolder = Folder("CleanseTestForced")
         File.WriteAllText(Path.Combine(SearchFolder, "sub", "OrphanTool.cfg"), "left behind")
         File.WriteAllText(Path.Combine(SearchFolder, "keep.txt"), "keep")
-        Settings("Respoint", "0", "AutoCheck", "0", "BackReg", "0", "BackFiles", "0", "DontAsk", "1")
+        Ui.Settings("Respoint", "0", "AutoCheck", "0", "BackReg", "0", "BackFiles", "0", "DontAsk", "1")
         Ui.Run(Sub()
                    Dim Main = Ui.MainWindow()
                    Main.RadMenuItem23.PerformClick()
