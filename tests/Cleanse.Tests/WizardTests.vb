@@ -11,7 +11,11 @@ Public Class WizardTests
         Dim Marker = Path.Combine(Path.GetTempPath(), "cleanse-test-uninstalled")
         File.Delete(Marker)
         Registry.CurrentUser.CreateSubKey("Software\CleanseTestWizard\Options").SetValue("Colour", "blue")
-        Ui.Settings("Respoint", "0", "AutoCheck", "0", "QuickScan", "0", "BackReg", "1", "BackFiles", "0", "DontAsk", "0")
+        Ui.Settings("Respoint", "0", "AutoCheck", "0", "QuickScan", "1", "BackReg", "1", "BackFiles", "1", "DontAsk", "0")
+        Dim ProgramFiles = Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "Program Files", "Cleanse Test Wizard")).FullName
+        File.WriteAllText(Path.Combine(ProgramFiles, "app.dat"), "program data")
+        Dim Zip = Path.Combine(Path.GetTempPath(), "cleanse-test-backup.zip")
+        File.Delete(Zip)
         Dim BackupFolder = Path.Combine(Environment.CurrentDirectory, "Backups", "Cleanse Test Wizard")
         If Directory.Exists(BackupFolder) Then Directory.Delete(BackupFolder, True)
         Using Entries As New UninstallEntries
@@ -35,6 +39,7 @@ Public Class WizardTests
                        Wizard.cmdNext.PerformClick()
                        Dim Confirm = Global.Cleanse.My.MyProject.Forms.YesNo
                        Assert.True(Confirm.Visible)
+                       Ui.Answer("file:" & Zip)
                        Confirm.Continuebtn.PerformClick()
                        Wizard.cmdNext.PerformClick()
                        Assert.False(Wizard.Visible)
@@ -43,8 +48,13 @@ Public Class WizardTests
             Assert.Null(Registry.CurrentUser.OpenSubKey("Software\CleanseTestWizard"))
             Assert.Null(Registry.CurrentUser.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestWizard"))
             Assert.False(Directory.Exists(InstallFolder))
+            Assert.False(File.Exists(Path.Combine(ProgramFiles, "app.dat")))
             Dim Backups = Directory.GetFiles(BackupFolder, "*.reg").Select(Function(F) File.ReadAllText(F)).ToList()
             Assert.Contains(Backups, Function(B) B.Contains("""Colour""=""blue"""))
+            Using Archive As New ICSharpCode.SharpZipLib.Zip.ZipFile(Zip)
+                Assert.Equal(1, CInt(Archive.Count))
+                Assert.EndsWith("app.dat", Archive(0).Name)
+            End Using
         End Using
     End Sub
 
