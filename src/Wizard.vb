@@ -767,7 +767,7 @@ Public Class wizard
                 End If
                 ' A quick scan covers only Program Files and the current user's Documents and
                 ' Settings folder on the system drive.
-                If Me.Quick.Checked = True Then
+                If Me.Quick.Checked = True And frmMain.ForceUninstall = False Then
                     Path = sysdrive & "Program Files"
                     SearchDrive(Path)
 

@@ -449,7 +449,7 @@ Partial Public Class frmMain
 
             End If
 
-            RefreshAll()
+            BeginInvoke(New MethodInvoker(AddressOf RefreshAll))
         End If
         MouseClicked = False
 
@@ -520,12 +520,12 @@ Partial Public Class frmMain
 
             End If
 
-            RefreshAll()
+            BeginInvoke(New MethodInvoker(AddressOf RefreshAll))
         End If
         MouseClicked = False
     End Sub
 
-    Private Sub startList_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles startList.MouseUp
+    Private Sub startList_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles startList.MouseDown, startList.MouseUp
         MouseClicked = True
     End Sub
 

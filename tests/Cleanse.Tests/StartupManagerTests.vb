@@ -37,14 +37,14 @@ Public Class StartupManagerTests
                        Assert.Same(Main.startList.Groups(0), Entry(Main).Group)
 
                        Tick(Main, False)
+                       Assert.True(Waiting.Until(Function() Not Entry(Main).Checked))
                        Assert.Null(Value(RunKey))
                        Assert.Equal("/bin/true --cleanse-test", Value(DisabledKey))
-                       Assert.False(Entry(Main).Checked)
 
                        Tick(Main, True)
+                       Assert.True(Waiting.Until(Function() Entry(Main).Checked))
                        Assert.Equal("/bin/true --cleanse-test", Value(RunKey))
                        Assert.Null(Value(DisabledKey))
-                       Assert.True(Entry(Main).Checked)
 
                        Entry(Main).Selected = True
                        Ui.Answer("Yes")

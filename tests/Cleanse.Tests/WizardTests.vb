@@ -63,7 +63,7 @@ Public Class WizardTests
         Dim SearchFolder = Folder("CleanseTestForced")
         File.WriteAllText(Path.Combine(SearchFolder, "sub", "OrphanTool.cfg"), "left behind")
         File.WriteAllText(Path.Combine(SearchFolder, "keep.txt"), "keep")
-        Ui.Settings("Respoint", "0", "AutoCheck", "0", "BackReg", "0", "BackFiles", "0", "DontAsk", "1")
+        Ui.Settings("Respoint", "0", "AutoCheck", "0", "QuickScan", "1", "BackReg", "0", "BackFiles", "0", "DontAsk", "1")
         Ui.Run(Sub()
                    Dim Main = Ui.MainWindow()
                    Main.RadMenuItem23.PerformClick()
