@@ -118,7 +118,7 @@ Partial Public Class frmMain
             ShowHotUpdate = False
             ShowSysHid = False
 
-            ReloadList()
+            BeginInvoke(New MethodInvoker(AddressOf ReloadList))
             Button2.Enabled = False
         Catch ex As Exception
 

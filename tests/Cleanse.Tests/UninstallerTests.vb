@@ -125,13 +125,20 @@ Public Class UninstallerTests
                            Assert.Equal("01/02/2023", Key.GetValue("InstallDate"))
                        End Using
                        Assert.Null(Registry.CurrentUser.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha"))
-                       Assert.Equal("Omega Ltd", Row(Main, "Cleanse Test Alpha").SubItems(4).Text)
+                       Assert.True(Waiting.Until(Function() Row(Main, "Cleanse Test Alpha").SubItems(4).Text = "Omega Ltd"))
                        Row(Main, "Cleanse Test Alpha").Selected = True
                        Main.Button3.PerformClick()
                        Main.lbPublisher.Text = "Sigma Ltd"
                        Ui.Answer("Yes", "OK")
-                       Main.Close()
+                       Row(Main, "Cleanse Test Beta").Selected = True
                        Assert.Equal("Sigma Ltd", Registry.LocalMachine.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha").GetValue("Publisher"))
+                       Assert.True(Waiting.Until(Function() Row(Main, "Cleanse Test Alpha").SubItems(4).Text = "Sigma Ltd"))
+                       Row(Main, "Cleanse Test Alpha").Selected = True
+                       Main.Button3.PerformClick()
+                       Main.lbPublisher.Text = "Tau Ltd"
+                       Ui.Answer("Yes", "OK")
+                       Main.Close()
+                       Assert.Equal("Tau Ltd", Registry.LocalMachine.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha").GetValue("Publisher"))
                    End Sub)
         End Using
     End Sub
