@@ -449,7 +449,7 @@ Partial Public Class frmMain
 
             End If
 
-            BeginInvoke(New MethodInvoker(AddressOf RefreshAll))
+            RefreshAll()
         End If
         MouseClicked = False
 
