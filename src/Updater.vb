@@ -34,7 +34,11 @@ Public Class Updater
     End Sub
 
     Private Sub Download_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Download.Click
-        Process.Start(DownloadPage)
+        Try
+            Process.Start(DownloadPage)
+        Catch ex As Exception
+            MsgBox("The download page could not be opened: " & DownloadPage, MsgBoxStyle.Exclamation)
+        End Try
     End Sub
 
     Private Sub CloseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseButton.Click
