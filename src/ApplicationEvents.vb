@@ -16,6 +16,8 @@ Namespace My
 
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.Cleanse.frmMain
+            ' Mono draws the list's column header only when the list is laid out while shown.
+            AddHandler Me.MainForm.Shown, Sub() Global.Cleanse.frmMain.lvwPathFiles.EndUpdate()
         End Sub
 
         Protected Overrides Sub OnCreateSplashScreen()
@@ -24,10 +26,11 @@ Namespace My
 
         ''' <summary>
         ''' A file given on the command line (a shortcut dropped on the program) is kept for
-        ''' frmMain_Load, after the program's path, as Windows writes the command line.
+        ''' frmMain_Load, after the program's path, as Windows writes the command line (its folders
+        ''' parted with "\").
         ''' </summary>
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Global.Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
-            If e.CommandLine.Count > 0 Then Splash.DragAndDrop = """" & System.Windows.Forms.Application.ExecutablePath & """ """ & e.CommandLine(0) & """"
+            If e.CommandLine.Count > 0 Then Splash.DragAndDrop = """" & System.Windows.Forms.Application.ExecutablePath & """ """ & e.CommandLine(0).Replace("/", "\") & """"
         End Sub
     End Class
 End Namespace

@@ -48,7 +48,7 @@ Partial Public Class frmMain
         If (lvwPathFiles2.SelectedIndices.Count > 0) Then
             i = lvwPathFiles2.SelectedIndices(0)
             If (i >= 0) Then
-                SelIndex = i
+                SelIndex = lvwPathFiles2.Items.Item(i).SubItems.Item(11).Text
                 TextBox2.Text = lvwPathFiles2.Items.Item(i).SubItems.Item(2).Text
                 InstallLocation = lvwPathFiles2.Items.Item(i).SubItems.Item(8).Text
                 ' An empty install location is shown as "NOT AVAILABLE". The jump to gda then

@@ -72,62 +72,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ActionButtonElement3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButtonElement3.Click
-
-        ' Tab 0 lists installed programs, 1 hotfixes, 2 broken entries, 3 system or hidden
-        ' entries; any other index does nothing. RefreshViewToolStripMenuItem_Click repeats this
-        ' switch and must be kept in step.
-        Select Case TabControl1.SelectedIndex
-            Case 0
-                ' Both flags are reset so ReloadList does not keep a hotfix or hidden mode from an
-                ' earlier tab.
-                ShowBrokenEntriesOn = 0
-                ShowHotUpdate = False
-                ShowSysHid = False
-                ReloadList()
-                Label6.Text = lvwPathFiles.Items.Count
-            Case 1
-                ' Tabs 1 and 3 clear the list themselves, and then add entries from both the HKCU
-                ' and HKLM keys.
-                lvwPathFiles.Items.Clear()
-
-                ' On 64-bit Windows the Wow6432Node paths are read instead of the native ones.
-                If Windows64 = True Then
-                    ShowHotfixUpdates("My Computer\HKEY_CURRENT_USER\Software\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall\")
-                    ShowHotfixUpdates("My Computer\HKEY_LOCAL_MACHINE\Software\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall\")
-
-                Else
-                    ShowHotfixUpdates("My Computer\HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Uninstall\")
-                    ShowHotfixUpdates("My Computer\HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Uninstall\")
-                End If
-
-
-                ' Icons are loaded only after both hives have filled the list.
-                GetMyIcons(1)
-                Label6.Text = lvwPathFiles.Items.Count
-
-            Case 2
-                ShowBrokenEntriesOn = 1
-                ShowHotUpdate = False
-                ShowSysHid = False
-                ReloadList()
-                Label6.Text = lvwPathFiles.Items.Count
-            Case 3
-                lvwPathFiles.Items.Clear()
-
-                If Windows64 = True Then
-                    ShowSysHidden("My Computer\HKEY_CURRENT_USER\Software\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall\")
-                    ShowSysHidden("My Computer\HKEY_LOCAL_MACHINE\Software\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall\")
-
-                Else
-                    ShowSysHidden("My Computer\HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Uninstall\")
-                    ShowSysHidden("My Computer\HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Uninstall\")
-                End If
-
-
-                GetMyIcons(1)
-                Label6.Text = lvwPathFiles.Items.Count
-
-        End Select
+        ' Reloads what the selected tab lists, as clicking that tab does.
+        TabControl1_Click(sender, e)
     End Sub
 
     Private Sub RadMenuItem22_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RadMenuItem22.Click
@@ -140,11 +86,11 @@ Partial Public Class frmMain
         If Trim(lbDisplayName.Text) = "" Then Return
 
         ' SelIndex must point at a live row of lvwPathFiles; column 2 holds the key path handed to
-        ' DeleteKey under HKLM.
+        ' DeleteKey under the entry's hive (column 10).
         If MsgBox(lvwPathFiles.Items(SelIndex).SubItems(0).Text & " will be removed from the " _
         & "registry  are you sure ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
-            DeleteKey(Registry.LocalMachine, lvwPathFiles.Items(SelIndex).SubItems(2).Text)
+            DeleteKey(If(lvwPathFiles.Items(SelIndex).SubItems(10).Text = "My Computer\HKEY_CURRENT_USER\", Registry.CurrentUser, Registry.LocalMachine), lvwPathFiles.Items(SelIndex).SubItems(2).Text)
             lvwPathFiles.Items(SelIndex).Remove()
         Else
             Pacchetto4 = lvwPathFiles.Items.Find("dd", True)
@@ -279,56 +225,8 @@ Partial Public Class frmMain
         End
     End Sub
 
-    ''' <summary>
-    ''' Must stay identical to the switch in ActionButtonElement3_Click.
-    ''' </summary>
     Private Sub RefreshViewToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RefreshViewToolStripMenuItem.Click
-        Select Case TabControl1.SelectedIndex
-            Case 0
-                ShowBrokenEntriesOn = 0
-                ShowHotUpdate = False
-                ShowSysHid = False
-                ReloadList()
-                Label6.Text = lvwPathFiles.Items.Count
-            Case 1
-                lvwPathFiles.Items.Clear()
-
-                If Windows64 = True Then
-                    ShowHotfixUpdates("My Computer\HKEY_CURRENT_USER\Software\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall\")
-                    ShowHotfixUpdates("My Computer\HKEY_LOCAL_MACHINE\Software\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall\")
-
-                Else
-                    ShowHotfixUpdates("My Computer\HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Uninstall\")
-                    ShowHotfixUpdates("My Computer\HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Uninstall\")
-                End If
-
-
-                GetMyIcons(1)
-                Label6.Text = lvwPathFiles.Items.Count
-
-            Case 2
-                ShowBrokenEntriesOn = 1
-                ShowHotUpdate = False
-                ShowSysHid = False
-                ReloadList()
-                Label6.Text = lvwPathFiles.Items.Count
-            Case 3
-                lvwPathFiles.Items.Clear()
-
-                If Windows64 = True Then
-                    ShowSysHidden("My Computer\HKEY_CURRENT_USER\Software\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall\")
-                    ShowSysHidden("My Computer\HKEY_LOCAL_MACHINE\Software\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall\")
-
-                Else
-                    ShowSysHidden("My Computer\HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Uninstall\")
-                    ShowSysHidden("My Computer\HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Uninstall\")
-                End If
-
-
-                GetMyIcons(1)
-                Label6.Text = lvwPathFiles.Items.Count
-
-        End Select
+        TabControl1_Click(sender, e)
     End Sub
 
 

@@ -38,13 +38,13 @@ Partial Public Class frmMain
 
     Private Sub UninstallIcon_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles UninstallIcon.Click
 
-        ' The icon can only be changed in edit mode. The chosen path is stored lower-cased in
-        ' IconFile, which Button2 later writes as DisplayIcon.
+        ' The icon can only be changed in edit mode. The chosen path is stored in IconFile, which
+        ' Button2 later writes as DisplayIcon.
         If EditInfo = True Then
             OpenFile.ShowDialog()
             ' An empty file name means nothing was picked, so IconFile is left unchanged.
             If OpenFile.FileName = "" Then Exit Sub
-            IconFile = LCase(OpenFile.FileName)
+            IconFile = OpenFile.FileName
             ExtractAssociatedIconEx(IconFile)
 
         Else

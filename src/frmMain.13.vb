@@ -235,8 +235,8 @@ Partial Public Class frmMain
         End If
         If MsgBox(lvwPathFiles.Items(SelIndex).SubItems(0).Text & " will be removed from the registry  are you sure ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' SelIndex must still point at the row shown in lbDisplayName. Column 2 supplies the
-            ' key path, which is deleted under HKEY_LOCAL_MACHINE.
-            ModReg.DeleteKey(Registry.LocalMachine, lvwPathFiles.Items(SelIndex).SubItems(2).Text)
+            ' key path, which is deleted under the entry's hive (column 10).
+            ModReg.DeleteKey(If(lvwPathFiles.Items(SelIndex).SubItems(10).Text = "My Computer\HKEY_CURRENT_USER\", Registry.CurrentUser, Registry.LocalMachine), lvwPathFiles.Items(SelIndex).SubItems(2).Text)
 
             ' The row is removed only after the confirmed delete call returns.
             lvwPathFiles.Items(SelIndex).Remove()

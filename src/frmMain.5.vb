@@ -143,15 +143,11 @@ Partial Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' Shows the folder size for the selected entry. Every tick that finds a selection disables the
-    ''' timer, while a tick with no selection leaves it running.
+    ''' Shows the folder size for the selected entry, the row SelIndex of lvwPathFiles. Every tick
+    ''' disables the timer.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If lvwPathFiles.SelectedIndices.Count <= 0 Then Exit Sub
-        Dim tempIndex = lvwPathFiles.SelectedIndices(0)
-        If tempIndex >= 0 Then
-            SelIndex = tempIndex
-        End If
+        Dim tempIndex = SelIndex
         Dim RegKeys As RegistryKey
         ' Column 10 holds LMorCU; any text containing "local" selects HKLM, anything else HKCU.
         If InStr(LCase(lvwPathFiles.Items(tempIndex).SubItems(10).Text), "local") <> 0 Then

@@ -14,25 +14,25 @@ Public Class UninstallerTests
             Entries.Add(Registry.LocalMachine, "CleanseTestHotfix", "DisplayName", "Cleanse Test Hotfix KB1", "UninstallString", "/bin/true")
             Entries.Add(Registry.CurrentUser, "CleanseTestSystem", "DisplayName", "Cleanse Test System", "UninstallString", "/bin/true", "SystemComponent", 1)
             Entries.Add(Registry.CurrentUser, "CleanseTestBroken", "DisplayName", "Cleanse Test Broken", "UninstallString", """/nowhere/uninst.exe"" /S")
+            Entries.Add(Registry.CurrentUser, "CleanseTestNoCommand", "DisplayName", "Cleanse Test No Command")
             Ui.Run(Sub()
                        Dim Main = Ui.MainWindow()
+                       ' The tab's click, the ribbon's Refresh and the context menu's Refresh each list the same.
                        Dim Expect = Sub(Tab As Integer, Listed As String, Left As String)
                                         Main.TabControl1.SelectedIndex = Tab
-                                        Ui.Click(Main.TabControl1)
-                                        Assert.Contains(Listed, Names(Main.lvwPathFiles))
-                                        Assert.DoesNotContain(Left, Names(Main.lvwPathFiles))
-                                        Assert.Equal(CStr(Main.lvwPathFiles.Items.Count), Main.Label6.Text)
+                                        For Each Reload As Action In {Sub() Ui.Click(Main.TabControl1), Sub() Main.ActionButtonElement3.PerformClick(), Sub() Main.RefreshViewToolStripMenuItem.PerformClick()}
+                                            Main.lvwPathFiles.Items.Clear()
+                                            Reload()
+                                            Assert.Contains(Listed, Names(Main.lvwPathFiles))
+                                            Assert.DoesNotContain(Left, Names(Main.lvwPathFiles))
+                                            Assert.Equal(CStr(Main.lvwPathFiles.Items.Count), Main.Label6.Text)
+                                        Next
                                     End Sub
+                       Expect(0, "Cleanse Test Alpha", "Cleanse Test System")
+                       Expect(1, "Cleanse Test System", "Cleanse Test No Command")
                        Expect(2, "Cleanse Test Hotfix KB1", "Cleanse Test Alpha")
                        Expect(3, "Cleanse Test Broken", "Cleanse Test Alpha")
                        Expect(4, "Cleanse Test System", "Cleanse Test Alpha")
-                       Expect(0, "Cleanse Test Alpha", "Cleanse Test System")
-                       Main.TabControl1.SelectedIndex = 0
-                       Main.ActionButtonElement3.PerformClick()
-                       Assert.Contains("Cleanse Test System", Names(Main.lvwPathFiles))
-                       Main.lvwPathFiles.Items.Clear()
-                       Main.RefreshViewToolStripMenuItem.PerformClick()
-                       Assert.Contains("Cleanse Test Hotfix KB1", Names(Main.lvwPathFiles))
                    End Sub)
         End Using
     End Sub
@@ -63,19 +63,29 @@ Public Class UninstallerTests
     End Sub
 
     <Fact>
-    Public Sub SearchListsNamesBeginningWithTheText()
+    Public Sub SearchListsNamesBeginningWithTheTextAndAHitActsOnItsOwnEntry()
+        Dim Folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "CleanseTestFolder")).FullName
+        File.WriteAllBytes(Path.Combine(Folder, "data.bin"), New Byte(2499) {})
         Using Entries As New UninstallEntries
-            Entries.Add(Registry.CurrentUser, "CleanseTestAlpha", "DisplayName", "Cleanse Test Alpha", "UninstallString", "/bin/true", "Publisher", "Alpha Ltd")
-            Entries.Add(Registry.CurrentUser, "CleanseTestBeta", "DisplayName", "Cleanse Test Beta", "UninstallString", "/bin/true")
+            ' The machine's entries come first in the full list, so the hit's row there is not its row among the hits.
+            Entries.Add(Registry.LocalMachine, "CleanseTestAlpha", "DisplayName", "Cleanse Test Alpha", "UninstallString", "/bin/true")
+            Entries.Add(Registry.CurrentUser, "CleanseTestBeta", "DisplayName", "Cleanse Test Beta", "UninstallString", "/bin/true", "Publisher", "Beta Ltd", "InstallLocation", Folder)
             Ui.Run(Sub()
                        Dim Main = Ui.MainWindow()
                        Main.ActionButtonElement3.PerformClick()
+                       Row(Main, "Cleanse Test Alpha").Selected = True
                        Main.ActionButtonElement10.PerformClick()
                        Assert.True(Main.SearchtxtBox.Visible)
-                       Main.SearchtxtBox.Text = "cleanse test a"
-                       Assert.Equal({"Cleanse Test Alpha"}, Names(Main.lvwPathFiles2))
+                       Main.SearchtxtBox.Text = "cleanse test b"
+                       Assert.Equal({"Cleanse Test Beta"}, Names(Main.lvwPathFiles2))
                        Main.lvwPathFiles2.Items(0).Selected = True
-                       Assert.Equal("Alpha Ltd", Main.lbPublisher.Text)
+                       Assert.Equal("Beta Ltd", Main.lbPublisher.Text)
+                       Assert.True(Waiting.Until(Function() Main.TextBox4.Text = "2.5 KB"), Main.TextBox4.Text)
+                       Assert.Equal("2.5 KB", Registry.CurrentUser.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestBeta").GetValue("DirectorySize"))
+                       Assert.Null(Registry.LocalMachine.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha").GetValue("DirectorySize"))
+                       Ui.Answer("No")
+                       Main.ActionButtonElement9.PerformClick()
+                       Assert.StartsWith("Cleanse Test Beta will be removed", Ui.Said(0))
                        Main.Button5.PerformClick()
                        Assert.Empty(Main.lvwPathFiles2.Items)
                        Assert.Equal("", Main.SearchtxtBox.Text)
@@ -118,11 +128,16 @@ Public Class UninstallerTests
                        Main.Button3.PerformClick()
                        Main.lbPublisher.Text = "Omega Ltd"
                        Main.TextBox3.Text = "01/02/2023"
+                       Dim Icon = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "CleanseTestPictures")).FullName, "Zeta.ico")
+                       File.WriteAllBytes(Icon, {})
+                       Ui.Answer("file:" & Icon)
+                       Ui.Click(Main.UninstallIcon)
                        Ui.Answer("OK")
                        Main.Button2.PerformClick()
                        Using Key = Registry.LocalMachine.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha")
                            Assert.Equal("Omega Ltd", Key.GetValue("Publisher"))
                            Assert.Equal("01/02/2023", Key.GetValue("InstallDate"))
+                           Assert.Equal(Icon, Key.GetValue("DisplayIcon"))
                        End Using
                        Assert.Null(Registry.CurrentUser.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha"))
                        Assert.True(Waiting.Until(Function() Row(Main, "Cleanse Test Alpha").SubItems(4).Text = "Omega Ltd"))
@@ -144,9 +159,11 @@ Public Class UninstallerTests
     End Sub
 
     <Fact>
-    Public Sub DeleteRemovesTheEntrysKeyAfterYesOnly()
+    Public Sub DeleteRemovesTheEntrysKeyFromItsOwnHiveAfterYesOnly()
         Using Entries As New UninstallEntries
             Entries.Add(Registry.LocalMachine, "CleanseTestAlpha", "DisplayName", "Cleanse Test Alpha", "UninstallString", "/bin/true")
+            Entries.Add(Registry.CurrentUser, "CleanseTestBeta", "DisplayName", "Cleanse Test Beta", "UninstallString", "/bin/true")
+            Entries.Add(Registry.CurrentUser, "CleanseTestGamma", "DisplayName", "Cleanse Test Gamma", "UninstallString", "/bin/true")
             Ui.Run(Sub()
                        Dim Main = Ui.MainWindow()
                        Main.ActionButtonElement3.PerformClick()
@@ -158,6 +175,16 @@ Public Class UninstallerTests
                        Main.ActionButtonElement9.PerformClick()
                        Assert.Null(Row(Main, "Cleanse Test Alpha"))
                        Assert.Null(Registry.LocalMachine.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha"))
+                       ' A current user's entry removed by the ribbon's Delete, another by the context menu.
+                       Row(Main, "Cleanse Test Beta").Selected = True
+                       Ui.Answer("Yes")
+                       Main.ActionButtonElement9.PerformClick()
+                       Row(Main, "Cleanse Test Gamma").Selected = True
+                       Ui.Answer("Yes")
+                       Main.ToolStripMenuItem2.PerformClick()
+                       Main.ActionButtonElement3.PerformClick()
+                       Assert.Null(Row(Main, "Cleanse Test Beta"))
+                       Assert.Null(Row(Main, "Cleanse Test Gamma"))
                    End Sub)
         End Using
     End Sub
@@ -192,8 +219,12 @@ Public Class UninstallerTests
             Entries.Add(Registry.CurrentUser, "CleanseTestAlpha", "DisplayName", "Cleanse Test Alpha", "UninstallString", "/bin/true", "Publisher", "Alpha Ltd")
             Ui.Settings("Respoint", "0", "AutoCheck", "0")
             Ui.Run(Sub()
-                       Splash.DragAndDrop = """" & Application.ExecutablePath & """ ""C:\Links\Cleanse Test Alpha.lnk"""
+                       ' The start code keeps a path of this machine given on the command line.
+                       Dim Start = GetType(frmMain).Assembly.GetType("Cleanse.My.MyApplication")
+                       Start.GetMethod("MyApplication_Startup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Activator.CreateInstance(Start),
+                           {Nothing, New ApplicationServices.StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)({"/home/me/Desktop/Cleanse Test Alpha.lnk"}))})
                        Try
+                           Ui.Answer("OK") ' a "not found" message, should one come, ends the test instead of holding it
                            Dim Main = Ui.MainWindow()
                            Assert.Equal("Alpha Ltd", Main.lbPublisher.Text)
                            Dim Offer = Global.Cleanse.My.MyProject.Forms.Dialog1
