@@ -573,7 +573,8 @@ Public Class wizard
             ' "C:\Windows\System32" gives "C:\Windows".
             GetPath = tmp(0) & "\" & tmp(1)
         Else
-            GetPath = Path
+            ' No system folder to pass over: no path holds vbNullChar.
+            GetPath = vbNullChar
         End If
 
         For Each dirInfo In foldersInMainFolder
@@ -602,7 +603,6 @@ Public Class wizard
 
         For Each fileInfo In filesInMainFolder
 
-            FilesCount = FilesCount + 1
             If StopSearch = True Then
                 Exit Sub
             End If
@@ -781,7 +781,6 @@ Public Class wizard
 
                 If Installedfolder <> "" Then
                     Me.Fileslv.Items.Add(Installedfolder)
-                    FilesCount = FilesCount + 1
                 End If
 
                 Me.Label5.Text = "Registry entries to be removed (" & LV.CheckedItems.Count & ")"

@@ -12,43 +12,59 @@ Public Class WizardTests
         File.Delete(Marker)
         Registry.CurrentUser.CreateSubKey("Software\CleanseTestWizard\Options").SetValue("Colour", "blue")
         Ui.Settings("Respoint", "0", "AutoCheck", "0", "QuickScan", "1", "BackReg", "1", "BackFiles", "1", "DontAsk", "0")
-        Dim ProgramFiles = Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "Program Files", "Cleanse Test Wizard")).FullName
-        File.WriteAllText(Path.Combine(ProgramFiles, "app.dat"), "program data")
         Dim Zip = Path.Combine(Path.GetTempPath(), "cleanse-test-backup.zip")
         File.Delete(Zip)
         Dim BackupFolder = Path.Combine(Environment.CurrentDirectory, "Backups", "Cleanse Test Wizard")
         If Directory.Exists(BackupFolder) Then Directory.Delete(BackupFolder, True)
+        ' The quick scan's drive is the working directory; the removal takes a path with a dot for a file's.
+        Dim WorkingDirectory = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "CleanseTestDrive")).FullName
+        Dim ProgramFiles = Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "Program Files", "Cleanse Test Wizard")).FullName
+        File.WriteAllText(Path.Combine(ProgramFiles, "app.dat"), "program data")
+        Dim Labs = Path.Combine(Environment.CurrentDirectory, "Program Files", "Cleanse Labs")
+        Dim Leftover = Directory.CreateDirectory(Path.Combine(Labs, "Cleanse Test Wizard Cache")).FullName
+        Directory.CreateDirectory(Path.Combine(Labs, "Other"))
         Using Entries As New UninstallEntries
             Entries.Add(Registry.CurrentUser, "CleanseTestWizard", "DisplayName", "Cleanse Test Wizard", "UninstallString", "touch " & Marker, "InstallLocation", InstallFolder)
-            Ui.Run(Sub()
-                       Dim Main = Ui.MainWindow()
-                       Main.ActionButtonElement3.PerformClick()
-                       Main.lvwPathFiles.Items.Cast(Of ListViewItem).Single(Function(R) R.Text = "Cleanse Test Wizard").Selected = True
-                       Main.Button1.PerformClick()
-                       Dim Wizard = Global.Cleanse.My.MyProject.Forms.wizard
-                       Assert.True(Wizard.Visible)
-                       Wizard.cmdNext.PerformClick()
-                       Assert.True(Waiting.Until(Function() File.Exists(Marker)))
-                       Wizard.cmdNext.PerformClick()
-                       Dim Keys = Wizard.LV.Items.Cast(Of ListViewItem).Select(Function(R) R.SubItems(1).Text.ToLower).ToList()
-                       Assert.Contains("software\cleansetestwizard", Keys)
-                       Assert.Contains(InstallFolder, Wizard.Fileslv.Items.Cast(Of ListViewItem).Select(Function(R) R.Text))
-                       Wizard.cmdNext.PerformClick()
-                       Assert.True(Wizard.RegPanel.Visible)
-                       Wizard.Fileslv.Items.Cast(Of ListViewItem).Single(Function(R) R.Text = InstallFolder).Checked = True
-                       Wizard.cmdNext.PerformClick()
-                       Dim Confirm = Global.Cleanse.My.MyProject.Forms.YesNo
-                       Assert.True(Confirm.Visible)
-                       Ui.Answer("file:" & Zip)
-                       Confirm.Continuebtn.PerformClick()
-                       Wizard.cmdNext.PerformClick()
-                       Assert.False(Wizard.Visible)
-                       Assert.DoesNotContain("Cleanse Test Wizard", Main.lvwPathFiles.Items.Cast(Of ListViewItem).Select(Function(R) R.Text))
-                   End Sub)
+            Try
+                Ui.Run(Sub()
+                           Dim Main = Ui.MainWindow()
+                           Main.ActionButtonElement3.PerformClick()
+                           Main.lvwPathFiles.Items.Cast(Of ListViewItem).Single(Function(R) R.Text = "Cleanse Test Wizard").Selected = True
+                           Main.Button1.PerformClick()
+                           Dim Wizard = Global.Cleanse.My.MyProject.Forms.wizard
+                           Assert.True(Wizard.Visible)
+                           Wizard.cmdNext.PerformClick()
+                           Assert.True(Waiting.Until(Function() File.Exists(Marker)))
+                           Wizard.cmdNext.PerformClick()
+                           Dim Keys = Wizard.LV.Items.Cast(Of ListViewItem).Select(Function(R) R.SubItems(1).Text.ToLower).ToList()
+                           Assert.Contains("software\cleansetestwizard", Keys)
+                           Assert.Contains(InstallFolder, Wizard.Fileslv.Items.Cast(Of ListViewItem).Select(Function(R) R.Text))
+                           Assert.True(Wizard.Fileslv.Items.Cast(Of ListViewItem).Single(Function(R) R.Text = Leftover).Checked)
+                           Wizard.cmdNext.PerformClick()
+                           Assert.True(Wizard.RegPanel.Visible)
+                           Dim Counted = Sub() Assert.Equal("Files/Folders to be removed (" & Wizard.Fileslv.CheckedItems.Count & ")", Wizard.Label9.Text)
+                           Counted()
+                           Wizard.Fileslv.Items.Cast(Of ListViewItem).Single(Function(R) R.Text = InstallFolder).Checked = True
+                           Counted()
+                           Wizard.cmdNext.PerformClick()
+                           Dim Confirm = Global.Cleanse.My.MyProject.Forms.YesNo
+                           Assert.True(Confirm.Visible)
+                           Ui.Answer("file:" & Zip)
+                           Confirm.Continuebtn.PerformClick()
+                           Wizard.cmdNext.PerformClick()
+                           Assert.False(Wizard.Visible)
+                           Assert.DoesNotContain("Cleanse Test Wizard", Main.lvwPathFiles.Items.Cast(Of ListViewItem).Select(Function(R) R.Text))
+                       End Sub)
+            Finally
+                Environment.CurrentDirectory = WorkingDirectory
+            End Try
             Assert.Null(Registry.CurrentUser.OpenSubKey("Software\CleanseTestWizard"))
             Assert.Null(Registry.CurrentUser.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestWizard"))
             Assert.False(Directory.Exists(InstallFolder))
             Assert.False(File.Exists(Path.Combine(ProgramFiles, "app.dat")))
+            Assert.False(Directory.Exists(Leftover))
+            Assert.True(Directory.Exists(Path.Combine(Labs, "Other")))
             Dim Backups = Directory.GetFiles(BackupFolder, "*.reg").Select(Function(F) File.ReadAllText(F)).ToList()
             Assert.Contains(Backups, Function(B) B.Contains("""Colour""=""blue"""))
             Using Archive As New ICSharpCode.SharpZipLib.Zip.ZipFile(Zip)
@@ -63,6 +79,7 @@ Public Class WizardTests
         Dim SearchFolder = Folder("CleanseTestForced")
         File.WriteAllText(Path.Combine(SearchFolder, "sub", "OrphanTool.cfg"), "left behind")
         File.WriteAllText(Path.Combine(SearchFolder, "keep.txt"), "keep")
+        Dim Leftover = Directory.CreateDirectory(Path.Combine(SearchFolder, "OrphanTool Data")).FullName
         Ui.Settings("Respoint", "0", "AutoCheck", "0", "QuickScan", "1", "BackReg", "0", "BackFiles", "0", "DontAsk", "1")
         Ui.Run(Sub()
                    Dim Main = Ui.MainWindow()
@@ -77,11 +94,13 @@ Public Class WizardTests
                    Dim Found = Wizard.Fileslv.Items.Cast(Of ListViewItem).Select(Function(R) R.Text).ToList()
                    Assert.Contains(Path.Combine(SearchFolder, "sub", "OrphanTool.cfg"), Found)
                    Assert.DoesNotContain(Path.Combine(SearchFolder, "keep.txt"), Found)
+                   Assert.True(Wizard.Fileslv.Items.Cast(Of ListViewItem).Single(Function(R) R.Text = Leftover).Checked)
                    Wizard.cmdNext.PerformClick()
                    Wizard.cmdNext.PerformClick()
                    Wizard.cmdNext.PerformClick()
                End Sub)
         Assert.False(File.Exists(Path.Combine(SearchFolder, "sub", "OrphanTool.cfg")))
         Assert.True(File.Exists(Path.Combine(SearchFolder, "keep.txt")))
+        Assert.False(Directory.Exists(Leftover))
     End Sub
 End Class
