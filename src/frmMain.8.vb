@@ -103,7 +103,7 @@ Partial Public Class frmMain
                 lvsi.Text = ModReg.GetSettingString(Registry.CurrentUser, vall, names(index), False)
                 item.SubItems.Add(lvsi)
                 item.SubItems.Add(vall)
-                If InStr(vall, "CURRENT", CompareMethod.Text) Then
+                If InStr(vall, "HKEY_CURRENT_USER", CompareMethod.Text) Then
                     tol = "HKEY_CURRENT_USER\"
                     Dim toli As ListViewGroup
                     ' Group 0 holds current-user entries and group 1 the machine and HKEY_USER
