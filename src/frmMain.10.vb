@@ -85,8 +85,8 @@ Partial Public Class frmMain
                         Fila.Checked = True
                         Fila.SubItems.Add(Change(current.Length))
                         numfiles.Text = "Number of files to be removed: " & FilesList.Items.Count
-                        ToolStripStatusLabel2.Text = Change(TotalToRemove) & " Approx space to reclaim"
                         TotalToRemove = current.Length + TotalToRemove
+                        ToolStripStatusLabel2.Text = Change(TotalToRemove) & " Approx space to reclaim"
                         TmpDeleted = False
 
                         BakDeleted = False

@@ -7,7 +7,8 @@ Public Class JunkFinderTests
         Dim Work = Directory.CreateDirectory(Path.Combine(Drive, "work")).FullName
         File.WriteAllText(Path.Combine(Work, "a.tmp"), "12345")
         File.WriteAllText(Path.Combine(Work, "b.bak"), "1234567890")
-        File.WriteAllText(Path.Combine(Work, "empty.txt"), "")
+        ' Subfolders are searched first: the last file found is not the empty one.
+        File.WriteAllText(Path.Combine(Directory.CreateDirectory(Path.Combine(Work, "sub")).FullName, "empty.txt"), "")
         File.WriteAllText(Path.Combine(Work, "keep.txt"), "keep")
         File.WriteAllText(Path.Combine(Skipped, "c.tmp"), "skipped")
         Registry.CurrentUser.CreateSubKey("SOFTWARE\Drasara\SkipDir\1").SetValue("DirToFilter", Skipped)
@@ -23,13 +24,14 @@ Public Class JunkFinderTests
                        Dim Found = Main.FilesList.Items.Cast(Of ListViewItem).ToDictionary(Function(R) IO.Path.GetFileName(R.Text), Function(R) R.SubItems(1).Text)
                        Assert.Equal({"a.tmp", "b.bak", "empty.txt"}, Found.Keys.OrderBy(Function(K) K))
                        Assert.Equal("10 bytes", Found("b.bak"))
+                       Assert.Equal("15 bytes Approx space to reclaim", Main.ToolStripStatusLabel2.Text)
                        Ui.Answer("OK")
                        Main.ActionButtonElement24.PerformClick()
                        Assert.Equal("15 bytes Where reclaimed from your hard drive.", Main.FilesList.Items(0).Text)
                    End Sub)
             Assert.False(File.Exists(Path.Combine(Work, "a.tmp")))
             Assert.False(File.Exists(Path.Combine(Work, "b.bak")))
-            Assert.False(File.Exists(Path.Combine(Work, "empty.txt")))
+            Assert.False(File.Exists(Path.Combine(Work, "sub", "empty.txt")))
             Assert.True(File.Exists(Path.Combine(Work, "keep.txt")))
             Assert.True(File.Exists(Path.Combine(Skipped, "c.tmp")))
         Finally
