@@ -1,7 +1,8 @@
 ' Stand-in for Telerik RadControls for WinForms (Telerik.WinControls.UI): a ribbon drawn with plain
 ' Windows Forms controls. A row holds the start button, the quick-access buttons and one button per
-' command tab; below it the active tab's chunks are captioned groups of buttons. Drop-down buttons
-' open their items as a menu. Styling properties are kept and do nothing.
+' command tab; below it the active tab's chunks are captioned groups of buttons. Each row keeps to one
+' line and scrolls when too long. Drop-down buttons open their items as a menu. Styling properties
+' are kept and do nothing.
 Imports System.ComponentModel
 Imports Telerik.WinControls
 
@@ -167,7 +168,7 @@ Namespace Telerik.WinControls.UI
         Inherits UserControl
         Implements ISupportInitialize
 
-        Private ReadOnly TopRow As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 30}
+        Private ReadOnly TopRow As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 30 + SystemInformation.HorizontalScrollBarHeight, .WrapContents = False, .AutoScroll = True}
         Private ReadOnly ChunkRow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False, .AutoScroll = True}
         Private ReadOnly Tips As New ToolTip
 
@@ -217,6 +218,7 @@ Namespace Telerik.WinControls.UI
             ChunkRow.Controls.Clear()
             For Each Chunk As RadItem In CommandTab.Items
                 Dim Group As New GroupBox With {.Text = Chunk.Text}
+                Chunk.View = Group
                 Dim Buttons As New FlowLayoutPanel With {.AutoSize = True, .Location = New Point(3, 18), .WrapContents = False}
                 For Each Item As RadItem In CType(Chunk, RadRibbonBarChunk).Items
                     If TypeOf Item Is RadButtonElement Then Buttons.Controls.Add(NewButton(Item, False))
