@@ -1644,14 +1644,15 @@ Private Sub EscribeBuffer(Ruta As String, Buffer() As Byte)
     'Limpiamos la memoria
     'Cerramos el archivo
 
-    Escribe = New FileStream(Ruta, FileMode.Open, FileAccess.Write, FileShare.None)
-    ' Sets the attributes to normal, clearing read-only, hidden and system, so the later
-    ' DeleteFile is not refused because of a read-only attribute.
+    ' Sets the attributes to normal, clearing read-only, hidden and system, so neither the open
+    ' for writing nor the later DeleteFile is refused because of a read-only attribute.
     SetAttr(Ruta, vbNormal)
+    Escribe = New FileStream(Ruta, FileMode.Open, FileAccess.Write, FileShare.None)
     Escribe.Seek(0, SeekOrigin.Begin)
     Escribe.Write(Buffer, 0, Buffer.Length)
-    ' Pushes the stream's buffered bytes to the operating system before Close.
-    Escribe.Flush()
+    ' Pushes the stream's buffered bytes through the operating system's cache to the disk before
+    ' Close, so each pass reaches the disk.
+    Escribe.Flush(True)
     Escribe.Close()
 End Sub
 

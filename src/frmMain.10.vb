@@ -190,7 +190,7 @@ Partial Public Class frmMain
                     fileInf = My.Computer.FileSystem.GetFileInfo(current.Text)
 
                     Try
-                        Dim size As Integer = fileInf.Length
+                        Dim size As Long = fileInf.Length
                         ' The row is removed and its size counted only after the delete succeeds;
                         ' files that fail stay listed and checked.
                         System.IO.File.Delete(current.Text)
@@ -287,6 +287,7 @@ Partial Public Class frmMain
                     rr = sr.ReadLine
                 Loop
 
+                sr.Close()
                 sr = Nothing
                 rr = Nothing
 
@@ -531,7 +532,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        ' The whole shred runs inside the worker's DoWork handler.
-        BurnAll()
+        ' BurnAll works on the form's controls, so the worker hands it to the form's own thread.
+        Me.Invoke(New MethodInvoker(AddressOf BurnAll))
     End Sub
 End Class

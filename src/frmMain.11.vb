@@ -444,7 +444,7 @@ Partial Public Class frmMain
 
     Private Sub ActionButtonElement23_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButtonElement23.Click
         FolderBrowserDialog1.ShowNewFolderButton = False
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim i As Object
         For i = 0 To DirList.Items.Count - 1
             ' InStr is a substring test, so a folder contained in an entry already listed is not
@@ -535,9 +535,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ActionButtonElement7_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButtonElement7.Click
-        ' On Cancel SelectedPath may be empty; DirectoryInfo then throws and the folder message is
-        ' shown.
+        ' On Cancel nothing is added, even when SelectedPath still holds an earlier folder.
         Dim result As DialogResult = FolderBrowserDialog1.ShowDialog()
+        If result <> DialogResult.OK Then Exit Sub
 
         BurnFiles.View = View.Details
 

@@ -1961,7 +1961,7 @@ Partial Class frmMain
         '
         resources.ApplyResources(Me.DirList, "DirList")
         Me.DirList.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader21})
-        Me.DirList.ContextMenuStrip = Me.ContextMenuStrip1
+        Me.DirList.ContextMenuStrip = Me.ContextMenuStrip1Junk
         Me.DirList.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.None
         Me.DirList.MultiSelect = False
         Me.DirList.Name = "DirList"

@@ -22,4 +22,22 @@ Public Class FileShredderTests
         Assert.False(File.Exists(Files(0)))
         Assert.False(File.Exists(Files(1)))
     End Sub
+
+    <Fact>
+    Public Sub AddFolderCancelledAddsNothingEvenAfterAnEarlierFolder()
+        Dim Folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "CleanseTestShredPicked")).FullName
+        File.WriteAllText(Path.Combine(Folder, "one.doc"), "secret data")
+        Try
+            Ui.Run(Sub()
+                       Dim Main = Ui.MainWindow()
+                       Main.TabItem4.PerformClick()
+                       Main.FolderBrowserDialog1.SelectedPath = Folder
+                       Ui.Answer("Cancel")
+                       Main.ActionButtonElement7.PerformClick()
+                       Assert.Empty(Main.BurnFiles.Items)
+                   End Sub)
+        Finally
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
 End Class

@@ -39,4 +39,47 @@ Public Class JunkFinderTests
             Directory.Delete(Drive, True)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SkipFolderListKeepsItsOwnMenuAndACancelledPickAddsNoFolder()
+        Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\Drasara", False)
+        Dim Drive = Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "T:")).FullName
+        Try
+            Ui.Run(Sub()
+                       Dim Main = Ui.MainWindow()
+                       Main.TabItem3.PerformClick()
+                       Assert.Same(Main.ContextMenuStrip1Junk, Main.DirList.ContextMenuStrip)
+                       Ui.Answer("Cancel")
+                       Main.ActionButtonElement23.PerformClick()
+                       Assert.Empty(Main.DirList.Items)
+                   End Sub)
+            Assert.Null(Registry.CurrentUser.OpenSubKey("SOFTWARE\Drasara\SkipDir\1"))
+        Finally
+            Directory.Delete(Drive, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CleaningDeletesAFileOverTwoGigabytes()
+        Dim Drive = Path.Combine(Environment.CurrentDirectory, "T:")
+        If Directory.Exists(Drive) Then Directory.Delete(Drive, True)
+        Dim Big = Path.Combine(Directory.CreateDirectory(Drive).FullName, "big.tmp")
+        Using Sparse = File.Create(Big)
+            Sparse.SetLength(2500000000L)
+        End Using
+        Try
+            Ui.Run(Sub()
+                       Dim Main = Ui.MainWindow()
+                       Main.TabItem3.PerformClick()
+                       Main.ActionButtonElement20.PerformClick()
+                       Assert.Equal(1, Main.FilesList.Items.Count)
+                       Ui.Answer("OK")
+                       Main.ActionButtonElement24.PerformClick()
+                       Assert.Equal("2.33 GB Where reclaimed from your hard drive.", Main.FilesList.Items(0).Text)
+                   End Sub)
+            Assert.False(File.Exists(Big))
+        Finally
+            Directory.Delete(Drive, True)
+        End Try
+    End Sub
 End Class
