@@ -29,7 +29,7 @@ Public Class Startup
 
         Call GetRootKeyAndPath("My Computer\HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Run\", RootKey, strPath)
         ' A missing key returns Nothing and the jump skips only this key's listing.
-        RegKeys = RootKey.OpenSubKey(strPath, True)
+        RegKeys = RootKey.OpenSubKey(strPath)
 
         If (RegKeys Is Nothing = False) Then
             strSubKeys = RegKeys.GetValueNames()
@@ -55,7 +55,7 @@ Public Class Startup
 CU:
 
         Call GetRootKeyAndPath("My Computer\HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\RunOnce\", RootKey, strPath)
-        RegKeys = RootKey.OpenSubKey(strPath, True)
+        RegKeys = RootKey.OpenSubKey(strPath)
 
         If (RegKeys Is Nothing = False) Then
             strSubKeys = RegKeys.GetValueNames()
@@ -65,7 +65,7 @@ CU:
             GoTo RO
         End If
 
-        For lngCount = 0 To strSubKeys.GetUpperBound(lngCount)
+        For lngCount = 0 To strSubKeys.GetUpperBound(0)
             StartItem = startList.Items.Add(strSubKeys(lngCount))
             StartItem.Checked = True
             StartSubItem = New ListViewItem.ListViewSubItem
@@ -80,7 +80,7 @@ RO:
 
 
         Call GetRootKeyAndPath("My Computer\HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\RunOnceEx\", RootKey, strPath)
-        RegKeys = RootKey.OpenSubKey(strPath, True)
+        RegKeys = RootKey.OpenSubKey(strPath)
 
         If (RegKeys Is Nothing = False) Then
             strSubKeys = RegKeys.GetValueNames()
@@ -90,7 +90,7 @@ RO:
             GoTo RX
         End If
 
-        For lngCount = 0 To strSubKeys.GetUpperBound(lngCount)
+        For lngCount = 0 To strSubKeys.GetUpperBound(0)
             StartItem = startList.Items.Add(strSubKeys(lngCount))
             StartItem.Checked = True
             StartSubItem = New ListViewItem.ListViewSubItem
@@ -105,7 +105,7 @@ RX:
 
 
         Call GetRootKeyAndPath("My Computer\HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\RunServices\", RootKey, strPath)
-        RegKeys = RootKey.OpenSubKey(strPath, True)
+        RegKeys = RootKey.OpenSubKey(strPath)
 
         If (RegKeys Is Nothing = False) Then
             strSubKeys2 = RegKeys.GetValueNames()
@@ -115,7 +115,7 @@ RX:
             GoTo RS
         End If
 
-        For lngCount = 0 To strSubKeys2.GetUpperBound(lngCount)
+        For lngCount = 0 To strSubKeys2.GetUpperBound(0)
             ' The second argument is an image index; RefreshAll replaces every row's ImageIndex
             ' after loading.
             StartItem = startList.Items.Add(strSubKeys2(lngCount), lngCount)
@@ -178,7 +178,7 @@ CU:
             GoTo RO
         End If
 
-        For lngCount = 0 To strSubKeys.GetUpperBound(lngCount)
+        For lngCount = 0 To strSubKeys.GetUpperBound(0)
             StartItem = startList.Items.Add(strSubKeys(lngCount))
             StartItem.Checked = True
             StartSubItem = New ListViewItem.ListViewSubItem
@@ -203,7 +203,7 @@ RO:
             GoTo RX
         End If
 
-        For lngCount = 0 To strSubKeys.GetUpperBound(lngCount)
+        For lngCount = 0 To strSubKeys.GetUpperBound(0)
             StartItem = startList.Items.Add(strSubKeys(lngCount))
             StartItem.Checked = True
             StartSubItem = New ListViewItem.ListViewSubItem
@@ -228,7 +228,7 @@ RX:
             GoTo RS
         End If
 
-        For lngCount = 0 To strSubKeys2.GetUpperBound(lngCount)
+        For lngCount = 0 To strSubKeys2.GetUpperBound(0)
             StartItem = startList.Items.Add(strSubKeys2(lngCount), lngCount)
             StartItem.Checked = True
             StartSubItem = New ListViewItem.ListViewSubItem
@@ -275,7 +275,8 @@ RS:
             Listing.SubItems.Add(UserName)
             Listing.Checked = True
         Next
-        UserName2 = Replace(Environment.GetFolderPath(Environment.SpecialFolder.Startup), UserName, "All Users")
+        UserName2 = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
+        ReDim tmpFiles(100)
         Call FindFiles("*", UserName2, tmpFiles)
         For i = 0 To tmpFiles.Length - 1
             If tmpFiles(i) = "" Then Exit For
@@ -299,7 +300,7 @@ RS:
             Listing.Checked = False
         Next
 
-        UserName3 = Replace(Environment.GetFolderPath(Environment.SpecialFolder.Startup), UserName, "All Users")
+        UserName3 = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
         Call FindFiles("*", UserName3 & "\Disabled\", tmpFiles3)
         For lIndex2 = 0 To tmpFiles3.Length - 1
             If tmpFiles3(lIndex2) = "" Then Exit For
@@ -480,7 +481,7 @@ NoKeys:
                 strPath = startList.Items(SeleNdx).SubItems(2).Text.Substring(45, Len(startList.Items(SeleNdx).SubItems(2).Text) - 45)
                 RootKey = Registry.LocalMachine
             ElseIf InStr(ReEnLocation, "HKEY_USER") Then
-                strPath = startList.Items(SeleNdx).SubItems(2).Text.Substring(36, Len(startList.Items(SeleNdx).SubItems(2).Text) - 46)
+                strPath = startList.Items(SeleNdx).SubItems(2).Text.Substring(36, Len(startList.Items(SeleNdx).SubItems(2).Text) - 36)
                 RootKey = Registry.Users
             End If
 
@@ -503,6 +504,7 @@ NoKeys:
         KeyY = Registry.CurrentUser
         Dim RegKeys = KeyY.OpenSubKey(DisSubKey, True)
         RegKeys.DeleteValue(startList.Items(SelectIndex).SubItems(0).Text)
+        RegKeys.Close()
     End Function
 
     Public Function RemoveEnabled(ByVal SeleNdx As Integer)
@@ -519,7 +521,7 @@ NoKeys:
                 strPath = startList.Items(SeleNdx).SubItems(2).Text.Substring(45, Len(startList.Items(SeleNdx).SubItems(2).Text) - 45)
                 RootKey = Registry.LocalMachine
             ElseIf InStr(ReEnLocation, "HKEY_USER") Then
-                strPath = startList.Items(SeleNdx).SubItems(2).Text.Substring(36, Len(startList.Items(SeleNdx).SubItems(2).Text) - 46)
+                strPath = startList.Items(SeleNdx).SubItems(2).Text.Substring(36, Len(startList.Items(SeleNdx).SubItems(2).Text) - 36)
                 RootKey = Registry.Users
             End If
 
@@ -529,7 +531,7 @@ NoKeys:
             NewEntryValue = startList.Items(SeleNdx).SubItems(1).Text
 
 
-            SaveSettingString(Registry.CurrentUser, strPath, NewEntryName, NewEntryValue, ModReg.SaveStringType.REG_SZ)
+            SaveSettingString(RootKey, strPath, NewEntryName, NewEntryValue, ModReg.SaveStringType.REG_SZ)
 
         End If
 
@@ -621,7 +623,7 @@ DController3:
         Dim UserName As String
 
         UserName = Environment.UserName
-        UserName2 = Replace(Environment.GetFolderPath(Environment.SpecialFolder.Startup), UserName, "All Users")
+        UserName2 = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
 
         ' Called from ItemCheck, Checked still holds the state before the click, so True moves the
         ' file into Disabled and False moves it back.
@@ -651,7 +653,7 @@ DController3:
         Dim UserName As String
 
         UserName = Environment.UserName
-        UserName2 = Replace(Environment.GetFolderPath(Environment.SpecialFolder.Startup), UserName, "All Users")
+        UserName2 = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
 
         ' Column 3 holds the user name only for the user's own Startup folder.
         If InStr(startList.Items(SeleNdx).SubItems(3).Text, UserName) Then
@@ -667,9 +669,9 @@ DController3:
         Dim DeleteLocation As String
         Dim RemoveKey As RegistryKey
         Dim WeCanDelete As RegistryKey
-        ' SelIndex keeps the last selection after the list is deselected, so this guards against
-        ' acting on a stale row.
-        If Not startList.Items(SelIndex).Selected Then
+        ' SelIndex keeps the last selection after the list is deselected or made shorter, so this
+        ' guards against acting on a stale row.
+        If SelIndex >= startList.Items.Count OrElse Not startList.Items(SelIndex).Selected Then
             MsgBox("An entry has not been selected. Click on the item you want to delete first.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -731,9 +733,9 @@ DController3:
             Else
                 Call Disable(e.Index)
             End If
-            ' The list is rebuilt so the row shows where the entry now lives; row indices may
-            ' change.
-            Call RefreshAll()
+            ' The list is rebuilt once the check change has landed, so the row shows where the entry
+            ' now lives; row indices may change.
+            BeginInvoke(New MethodInvoker(AddressOf RefreshAll))
         End If
         MouseClicked = False
     End Sub
@@ -764,7 +766,7 @@ DController3:
     End Sub
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
-        Call GoogleIt(startList.Items(SelIndex).SubItems(0).Text)
+        If SelIndex < startList.Items.Count Then Call GoogleIt(startList.Items(SelIndex).SubItems(0).Text)
     End Sub
 
     Function GoogleIt(ByVal GWhat As String)

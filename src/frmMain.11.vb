@@ -266,7 +266,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ActionButtonElement5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButtonElement5.Click
-        GoogleIt(startList.Items(SelIndex2).SubItems(0).Text)
+        If SelIndex2 < startList.Items.Count Then GoogleIt(startList.Items(SelIndex2).SubItems(0).Text)
     End Sub
 
     Private Sub ActionButtonElement18_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButtonElement18.Click

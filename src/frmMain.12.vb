@@ -533,7 +533,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
-        GoogleIt(startList.Items.Item(SelIndex2).SubItems(0).Text)
+        If SelIndex2 < startList.Items.Count Then GoogleIt(startList.Items.Item(SelIndex2).SubItems(0).Text)
     End Sub
 
     Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click

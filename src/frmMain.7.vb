@@ -324,6 +324,7 @@ Partial Public Class frmMain
 nxt:
                     TextLine = objReader.ReadLine
                 End While
+                objReader.Close()
                 objReader = Nothing
                 TextLine = Nothing
             Catch ex As Exception
@@ -361,7 +362,7 @@ nxt:
     Function GoogleIt(ByVal GWhat As String)
         Try
             ' Any failure to start the browser is swallowed, and nothing is returned.
-            Process.Start("http://www.google.com.au/search?q=" & GWhat)
+            Process.Start("http://www.google.com.au/search?q=" & Uri.EscapeDataString(GWhat))
         Catch ex As Exception
             Exit Function
         End Try
@@ -373,9 +374,8 @@ nxt:
         ' each block must read its values before the next key is resolved.
         ModReg.GetRootKeyAndPath("My Computer\HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Run\", _
                                  RootKey2, strPath2)
-        ' The key is opened for writing, which needs write permission on the HKLM key. OpenSubKey
-        ' throws instead of returning Nothing when that is denied.
-        Dim thisKey As Microsoft.Win32.RegistryKey = RootKey2.OpenSubKey(strPath2, True)
+        ' The key is opened for reading only, which every user may do on the HKLM key.
+        Dim thisKey As Microsoft.Win32.RegistryKey = RootKey2.OpenSubKey(strPath2)
 
         If thisKey IsNot Nothing Then
             Dim sNames() As String = thisKey.GetValueNames()
@@ -415,7 +415,7 @@ nxt:
         ModReg.GetRootKeyAndPath("My Computer\HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\RunOnce\", _
                          RootKey2, strPath2)
 
-        thisKey = RootKey2.OpenSubKey(strPath2, True)
+        thisKey = RootKey2.OpenSubKey(strPath2)
 
         If thisKey IsNot Nothing Then
             Dim sNames() As String = thisKey.GetValueNames()
@@ -449,7 +449,7 @@ nxt:
         ModReg.GetRootKeyAndPath("My Computer\HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\RunOnceEx\", _
                          RootKey2, strPath2)
 
-        thisKey = RootKey2.OpenSubKey(strPath2, True)
+        thisKey = RootKey2.OpenSubKey(strPath2)
 
         If thisKey IsNot Nothing Then
             Dim sNames() As String = thisKey.GetValueNames()
@@ -482,7 +482,7 @@ nxt:
         ModReg.GetRootKeyAndPath("My Computer\HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\RunServices\", _
                          RootKey2, strPath2)
 
-        thisKey = RootKey2.OpenSubKey(strPath2, True)
+        thisKey = RootKey2.OpenSubKey(strPath2)
 
         If thisKey IsNot Nothing Then
             Dim sNames() As String = thisKey.GetValueNames()
@@ -678,9 +678,8 @@ nxt:
 nxt21:
 
         Dim szAppPath As String
-        ' The shared Startup folder comes from replacing the user name in the per-user path. For
-        ' user X, ...\Users\X\...\Startup becomes ...\Users\All Users\...\Startup.
-        szAppPath = Replace(Environment.GetFolderPath(Environment.SpecialFolder.Startup), user, "All Users")
+        ' The shared Startup folder is the common one, wherever the system keeps it.
+        szAppPath = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
 
         ' ReDim empties the array. FindFiles overwrites only as many slots as it finds names, so
         ' without this the per-user names past that count would be listed again under All Users.
@@ -718,7 +717,7 @@ nxt22:
             li.Checked = False
         Next a
 nxt221:
-        szAppPath = Replace(Environment.GetFolderPath(Environment.SpecialFolder.Startup), user, "All Users")
+        szAppPath = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
 
         FindFiles("*", szAppPath & "\Disabled" & "\", szAppPath2)
 

@@ -168,7 +168,7 @@ Partial Public Class frmMain
                 checkIt = InStr(cap, "HKEY_USER")
                 If checkIt Then
                     ' 26 + 10 for "HKEY_USER\" = 36 characters to cut.
-                    strPath2 = startList.Items.Item(SeleNdx).SubItems(2).Text.Substring(36, Len(startList.Items.Item(SeleNdx).SubItems(2).Text) - 46)
+                    strPath2 = startList.Items.Item(SeleNdx).SubItems(2).Text.Substring(36, Len(startList.Items.Item(SeleNdx).SubItems(2).Text) - 36)
                     cse = Registry.Users
                 End If
             End If
@@ -196,6 +196,7 @@ Partial Public Class frmMain
 
         'delete the received value from the disabled list entry  of registry table
         Keubi.DeleteValue(startList.Items.Item(SelectIndex).SubItems(0).Text)
+        Keubi.Close()
 
     End Function
 
@@ -226,7 +227,7 @@ Partial Public Class frmMain
             Else
                 checkIt = InStr(cap, "HKEY_USER")
                 If checkIt Then
-                    strPath2 = startList.Items.Item(SeleNdx).SubItems(2).Text.Substring(36, Len(startList.Items.Item(SeleNdx).SubItems(2).Text) - 46)
+                    strPath2 = startList.Items.Item(SeleNdx).SubItems(2).Text.Substring(36, Len(startList.Items.Item(SeleNdx).SubItems(2).Text) - 36)
                     cse = Registry.Users
                 End If
             End If
@@ -234,7 +235,7 @@ Partial Public Class frmMain
         Dim name = startList.Items.Item(SeleNdx).SubItems(0).Text
         Dim val = startList.Items.Item(SeleNdx).SubItems(1).Text
 
-        ModReg.SaveSettingString(Registry.CurrentUser, strPath2, name, val, ModReg.SaveStringType.REG_SZ)
+        ModReg.SaveSettingString(cse, strPath2, name, val, ModReg.SaveStringType.REG_SZ)
     End Function
 
     Public Function Disable(ByVal SeliNdx As Integer)
@@ -312,9 +313,8 @@ Partial Public Class frmMain
 
     Public Function DisableFolder(ByVal SeliNdx As Integer)
         Dim name = Environment.UserName
-        ' The all-users startup folder is found by replacing the user name in the per-user startup
-        ' path with "All Users".
-        Dim path = Replace(Environment.GetFolderPath(Environment.SpecialFolder.Startup), name, "All Users")
+        ' The all-users startup folder is the common one, wherever the system keeps it.
+        Dim path = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
         If startList.Items.Item(SeliNdx).Checked = False Then
             ' A file path that contains the user name belongs to the per-user startup folder; any
             ' other goes to the all-users folder.
@@ -345,7 +345,7 @@ Partial Public Class frmMain
 
     Public Function ReEnFolder(ByVal SeleNdx)
         Dim name = Environment.UserName
-        Dim path = Replace(Environment.GetFolderPath(Environment.SpecialFolder.Startup), name, "All Users")
+        Dim path = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
 
 
         If File.Exists(startList.Items(SeleNdx).SubItems(1).Text) Then
@@ -366,7 +366,7 @@ Partial Public Class frmMain
 
     Public Sub DeleteEntry()
 
-        If startList.Items(SelIndex2).Selected = False Then
+        If SelIndex2 >= startList.Items.Count OrElse startList.Items(SelIndex2).Selected = False Then
             MsgBox("An entry has not been selected. Click on the item you want to delete first.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -479,7 +479,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub RibbonButton19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        GoogleIt(startList.Items(SelIndex2).SubItems(0).Text)
+        If SelIndex2 < startList.Items.Count Then GoogleIt(startList.Items(SelIndex2).SubItems(0).Text)
     End Sub
 
     Private Sub RibbonButton20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

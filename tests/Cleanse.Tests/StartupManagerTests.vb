@@ -29,6 +29,8 @@ Public Class StartupManagerTests
         Registry.CurrentUser.CreateSubKey(RunKey).SetValue("CleanseTestRun", "/bin/true --cleanse-test")
         Registry.LocalMachine.CreateSubKey(RunKey).SetValue("CleanseTestMachineRun", "/bin/true --machine")
         Dim MachineDisabledKey = "Software\Startup Defender\HKEY_LOCAL_MACHINE\" & RunKey
+        Dim UsersDisabledKey = "Software\Startup Defender\HKEY_USER\.DEFAULT\" & RunKey
+        Registry.CurrentUser.CreateSubKey(UsersDisabledKey).SetValue("CleanseTestUsersRun", "/bin/true --users")
         Try
             Ui.Run(Sub()
                        Dim Main = Ui.MainWindow()
@@ -58,17 +60,30 @@ Public Class StartupManagerTests
                        Assert.Equal("/bin/true --machine", Value(RunKey, Registry.LocalMachine, "CleanseTestMachineRun"))
                        Assert.Null(Value(MachineDisabledKey, Name:="CleanseTestMachineRun"))
 
+                       ' An entry disabled from another user's key comes back to that key.
+                       Tick(Main, True, "CleanseTestUsersRun")
+                       Assert.Equal("/bin/true --users", Value(".DEFAULT\" & RunKey, Registry.Users, "CleanseTestUsersRun"))
+                       Assert.True(Waiting.Until(Function() Not Main.startList.Items.Cast(Of ListViewItem).Any(Function(R) R.Text = "CleanseTestUsersRun")))
+
+                       ' The last row is deleted; Delete and Search then find no row selected.
+                       Assert.Equal(Main.startList.Items.Count - 1, Entry(Main).Index)
                        Entry(Main).Selected = True
                        Ui.Answer("Yes")
                        Main.ActionButtonElement19.PerformClick()
                        Assert.Null(Value(RunKey))
                        Assert.DoesNotContain("CleanseTestRun", Main.startList.Items.Cast(Of ListViewItem).Select(Function(R) R.Text))
+                       Ui.Answer("OK")
+                       Main.ActionButtonElement19.PerformClick()
+                       Assert.StartsWith("An entry has not been selected.", Ui.Said.Last())
+                       Main.ActionButtonElement5.PerformClick()
                    End Sub)
         Finally
             Registry.CurrentUser.CreateSubKey(RunKey).DeleteValue("CleanseTestRun", False)
             Registry.CurrentUser.CreateSubKey(DisabledKey).DeleteValue("CleanseTestRun", False)
             Registry.LocalMachine.CreateSubKey(RunKey).DeleteValue("CleanseTestMachineRun", False)
             Registry.CurrentUser.CreateSubKey(MachineDisabledKey).DeleteValue("CleanseTestMachineRun", False)
+            Registry.CurrentUser.CreateSubKey(UsersDisabledKey).DeleteValue("CleanseTestUsersRun", False)
+            Registry.Users.CreateSubKey(".DEFAULT\" & RunKey).DeleteValue("CleanseTestUsersRun", False)
         End Try
     End Sub
 End Class
