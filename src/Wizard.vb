@@ -242,7 +242,8 @@ Public Class wizard
         mComp = vbTextCompare 'Text Comparison
         Result = InStr(LCase(TestString), LCase(Me.cboFind.Text), mComp)
 
-        If Result = 0 Then
+        ' An empty search text would match every key, so it matches none.
+        If Result = 0 Or Me.cboFind.Text = "" Then
             ValidateString = False
         Else
             ValidateString = True
@@ -317,7 +318,7 @@ Public Class wizard
             Next
             .EndUpdate()
         End With
-        FilesCount = 0
+        If Me.CurList Is Fileslv Then FilesCount = 0
     End Sub
 
 
@@ -385,14 +386,13 @@ Public Class wizard
     End Sub
 
     ''' <summary>
-    ''' Runs two passes over the checked entries: files first, then folders. An entry counts as a
-    ''' file when its whole path holds a dot after the first character, and as a folder when it
-    ''' holds none. A dot in any parent folder name therefore also puts an entry in the file pass.
+    ''' Runs two passes over the checked entries: files first, then folders, each told by what is
+    ''' on the disk. A file leaves the list only when it was deleted.
     ''' </summary>
     Public Sub RemoveCheckedFiles()
         On Error Resume Next
         Dim ListItem As ListViewItem
-        Dim strPath, o
+        Dim strPath
 
 
         If BackUpFiles.Checked = True And AnyCheckedFiles() = True Then
@@ -402,7 +402,14 @@ Public Class wizard
                 MkDir(Application.StartupPath & "\Backups\" & UninstallName)
             End If
 
+            Err.Clear()
             BackUpAllFiles()
+            ' A failed backup leaves every file in place.
+            If Err.Number <> 0 Then
+                BackingUp.Close()
+                MsgBox("There was an error your files were not backed up and have not been removed", MsgBoxStyle.Critical)
+                Exit Sub
+            End If
 
         End If
 
@@ -412,12 +419,10 @@ Public Class wizard
             For Each ListItem In .CheckedItems
                 If ListItem.Checked Then
                     strPath = ListItem.Text
-                    o = InStr(strPath, ".")
-                    ' A path whose only dot is its first character falls in neither pass and is
-                    ' left alone.
-                    If o > 1 Then 'Here is our CheckedItem to Delete
+                    If File.Exists(strPath) Then 'Here is our CheckedItem to Delete
+                        Err.Clear()
                         File.Delete(strPath)
-                        ListItem.Remove()
+                        If Err.Number = 0 Then ListItem.Remove()
 
                     End If
                 End If
@@ -427,8 +432,7 @@ Public Class wizard
 
                 If ListItem.Checked Then
                     strPath = ListItem.Text
-                    o = InStr(strPath, ".")
-                    If o < 1 Then 'Here is our CheckedItem to Delete
+                    If Directory.Exists(strPath) Then 'Here is our CheckedItem to Delete
                         ' This plain Directory.Delete only succeeds on an empty folder. A
                         ' non-empty one raises an error that On Error Resume Next skips, and the
                         ' recursive delete below removes it.
@@ -552,6 +556,8 @@ Public Class wizard
     ''' </summary>
     Public Sub SearchDrive(ByVal Path As String)
         On Error Resume Next
+        ' An empty name would match every folder and file, so it lists none.
+        If Me.Label4.Text = "" Then Exit Sub
         Dim mainFolder As New DirectoryInfo(Path)
 
         Dim foldersInMainFolder() As DirectoryInfo = mainFolder.GetDirectories
@@ -1179,6 +1185,7 @@ Public Class wizard
 
                     response = s.ReadLine()
                 End While
+                s.Close()
                 s = Nothing
                 response = Nothing
 

@@ -80,6 +80,8 @@ Public Class WizardTests
         File.WriteAllText(Path.Combine(SearchFolder, "sub", "OrphanTool.cfg"), "left behind")
         File.WriteAllText(Path.Combine(SearchFolder, "keep.txt"), "keep")
         Dim Leftover = Directory.CreateDirectory(Path.Combine(SearchFolder, "OrphanTool Data")).FullName
+        Dim DottedFolder = Directory.CreateDirectory(Path.Combine(SearchFolder, "OrphanTool.Cache")).FullName
+        File.WriteAllText(Path.Combine(SearchFolder, "sub", "OrphanToolrc"), "no extension")
         Ui.Settings("Respoint", "0", "AutoCheck", "0", "QuickScan", "1", "BackReg", "0", "BackFiles", "0", "DontAsk", "1")
         Ui.Run(Sub()
                    Dim Main = Ui.MainWindow()
@@ -102,5 +104,42 @@ Public Class WizardTests
         Assert.False(File.Exists(Path.Combine(SearchFolder, "sub", "OrphanTool.cfg")))
         Assert.True(File.Exists(Path.Combine(SearchFolder, "keep.txt")))
         Assert.False(Directory.Exists(Leftover))
+        Assert.False(Directory.Exists(DottedFolder))
+        Assert.False(File.Exists(Path.Combine(SearchFolder, "sub", "OrphanToolrc")))
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyNameFindsNothingAndAFailedBackupRemovesNothing()
+        Dim SearchFolder = Folder("CleanseTestEmptyName")
+        Dim Locked = Path.Combine(SearchFolder, "OrphanLock.dat")
+        File.WriteAllText(Locked, "in use")
+        Ui.Settings("Respoint", "0", "AutoCheck", "0", "QuickScan", "1", "BackReg", "0", "BackFiles", "1", "DontAsk", "1")
+        Ui.Run(Sub()
+                   Dim Main = Ui.MainWindow()
+                   Main.RadMenuItem23.PerformClick()
+                   Dim Wizard = Global.Cleanse.My.MyProject.Forms.wizard
+                   Wizard.Dirtxt.Text = SearchFolder
+                   Wizard.cmdNext.PerformClick()
+                   Assert.Empty(Wizard.LV.Items)
+                   Assert.Empty(Wizard.Fileslv.Items)
+               End Sub)
+        Dim Zip = Path.Combine(Path.GetTempPath(), "cleanse-test-failed-backup.zip")
+        File.Delete(Zip)
+        Using Lock As New FileStream(Locked, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            Ui.Run(Sub()
+                       Dim Main = Ui.MainWindow()
+                       Main.RadMenuItem23.PerformClick()
+                       Dim Wizard = Global.Cleanse.My.MyProject.Forms.wizard
+                       Wizard.Filetxt.Text = "OrphanLock"
+                       Wizard.Dirtxt.Text = SearchFolder
+                       Wizard.cmdNext.PerformClick()
+                       Wizard.cmdNext.PerformClick()
+                       Ui.Answer("file:" & Zip, "OK")
+                       Wizard.cmdNext.PerformClick()
+                       Assert.StartsWith("There was an error your files were not backed up", Ui.Said.Last())
+                   End Sub)
+        End Using
+        Assert.True(File.Exists(Locked))
+        Directory.Delete(SearchFolder, True)
     End Sub
 End Class
