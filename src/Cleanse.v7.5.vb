@@ -158,6 +158,7 @@ gda:
                     End If
                     Line = sr.ReadLine()
                 Loop
+                sr.Close()
                 sr = Nothing
                 Line = Nothing
             Catch ex As Exception

@@ -50,6 +50,7 @@ Friend Class MainForm
                     End If
                     Line = lnefile.ReadLine()
                 Loop
+                lnefile.Close()
                 lnefile = Nothing
                 Line = Nothing
             Catch exc As Exception

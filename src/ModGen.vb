@@ -11,6 +11,7 @@ Module ModGen
     Public Function IsImportBinary(ByVal sInFile As String) As Boolean
         Dim stream As New System.IO.StreamReader(sInFile)
         Dim sln As String = stream.ReadLine()
+        stream.Close()
         ' Only the first line is checked; an empty file gives Nothing, and InStr then returns 0.
         If InStr(1, sln, vbNullChar) <> 0 Then IsImportBinary = True
     End Function
@@ -52,7 +53,7 @@ End Function
 
     Private Declare Function GetShortPathName Lib "kernel32" Alias "GetShortPathNameA" _
       (ByVal lpszLongPath As String, ByVal lpszShortPath As String, _
-       ByVal cchBuffer As Long) As Integer
+       ByVal cchBuffer As Integer) As Integer
 
     Public Function GetDosPath(ByVal LongPath As String) As String
         Dim mChar As Char

@@ -78,6 +78,7 @@ Public Class YesNo
                     line = sr.ReadLine
                 Loop
 
+                sr.Close()
                 sr = Nothing
                 line = Nothing
             Catch ex As Exception

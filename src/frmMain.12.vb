@@ -276,6 +276,7 @@ Partial Public Class frmMain
 
                 sLine = objReader.ReadLine
             Loop
+            objReader.Close()
             objReader = Nothing
             sLine = Nothing
         Catch Ex As Exception
@@ -410,11 +411,11 @@ Partial Public Class frmMain
             Else
 
                 Dim PathShortWinXP, FileName
-                ' The folder is turned into its short form because the command line is joined
-                ' without quotes, and a space in the folder would split the argument.
+                ' The folder is turned into its short form, and the whole file name is quoted, so a
+                ' space in either does not split the argument.
                 PathShortWinXP = GetShortPathName(ModGen.PathOnly(RegBackupSave.FileName), frmMain.DirectoryPathLength.WindowsXP)
                 FileName = ModGen.FileOnly(RegBackupSave.FileName)
-                regback = "REGEDIT.EXE  /E " & PathShortWinXP & "\" & FileName
+                regback = "REGEDIT.EXE  /E """ & PathShortWinXP & "\" & FileName & """"
                 waiting.ShowDialog()
                 waiting.Refresh()
                 Me.Refresh()
@@ -442,7 +443,7 @@ Partial Public Class frmMain
 
                     ' /s makes regedit import without its own confirmation prompt, so this MsgBox
                     ' is the only one.
-                    regback = "REGEDIT.EXE /s " & PathShortWinXP & "\" & FileName
+                    regback = "REGEDIT.EXE /s """ & PathShortWinXP & "\" & FileName & """"
                 Else
                     MsgBox("No changes made.", MsgBoxStyle.Information)
                     Exit Sub

@@ -57,12 +57,12 @@ Partial Public Class frmMain
 #Region " Icon Handler "
     Public Class IconHandler
         Public ExtArray As ArrayList
-        <DllImport("shell32.dll", EntryPoint:="ExtractIcon", CallingConvention:=CallingConvention.Cdecl)> _
+        <DllImport("shell32.dll", EntryPoint:="ExtractIcon", CallingConvention:=CallingConvention.StdCall)> _
         Private Shared Function ExtractIcon(ByVal hIcon As IntPtr, ByVal lpszExeFileName As String, _
                                            ByVal nIconIndex As Integer) As IntPtr
         End Function
 
-        <DllImport("user32", EntryPoint:="DestroyIcon", CallingConvention:=CallingConvention.Cdecl)> _
+        <DllImport("user32", EntryPoint:="DestroyIcon", CallingConvention:=CallingConvention.StdCall)> _
         Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
         End Function
 

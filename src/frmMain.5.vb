@@ -46,10 +46,9 @@ Partial Public Class frmMain
         ' characters, "C:\a.exe".
         If ExePoint Then
             Group = Count - ExePoint
-            ' When the extension already ends the string, this returns the DisplayIcon field as it
-            ' stands, not the argument.
+            ' When the extension already ends the string, this returns the argument as it stands.
             If Group = 3 Then
-                Stripper = DisplayIcon
+                Stripper = FilePath
                 Exit Function
             Else
                 Rem1 = Group - 3
@@ -66,7 +65,7 @@ Partial Public Class frmMain
         If icocount Then
             Group = Count - icocount
             If Group = 3 Then
-                Stripper = DisplayIcon
+                Stripper = FilePath
                 Exit Function
             Else
                 Rem1 = Group - 3
@@ -81,7 +80,7 @@ Partial Public Class frmMain
         If dllcount Then
             Group = Count - dllcount
             If Group = 3 Then
-                strippercheck = DisplayIcon
+                strippercheck = FilePath
             Else
                 Rem1 = Group - 3
                 strippercheck = Var.Substring(0, Count - Rem1)
@@ -158,12 +157,14 @@ Partial Public Class frmMain
         ' Column 2 holds the entry's key path, as written by ShowSysHidden.
         RegLoc = lvwPathFiles.Items(tempIndex).SubItems(2).Text
         Dim newrepsizeact As String
-        GetSettingString(RegKeys, "DirectorySize", newrepsizeact, False)
+        newrepsizeact = GetSettingString(RegKeys, RegLoc, "DirectorySize", False)
 
+        ' A size already kept in the entry's key is shown as it is.
         If Trim(newrepsizeact) <> "" Then
             TextBox4.Text = newrepsizeact
             Timer1.Enabled = False
             Thread.Abort()
+            Exit Sub
         End If
 
         ' A size computed this run is written back to the entry's key as REG_SZ, so a later
@@ -239,6 +240,7 @@ Partial Public Class frmMain
                         KeysPath(LC) = strPath
 
                         If File.Exists(DisplayIcon) Then
+                            NewList = lvwPathFiles.Items.Add(DisPlayName)
 
                             ' NewC is a per-entry registry marker. It is written as "1" the first
                             ' time the entry is seen, so an entry counts as new in one scan only.
@@ -254,8 +256,7 @@ Partial Public Class frmMain
                             If InStr(LCase(DisPlayName), "hotfix") Or InStr(LCase(DisPlayName), "security update") Or InStr(LCase(DisPlayName), "update") Then
                                 Dim sdlf = lvwPathFiles.Groups(2)
                                 NewList.Group = sdlf
-                            End If
-                            If SystemComponent = 1 Then
+                            ElseIf SystemComponent = 1 Then
                                 Dim sdlf = lvwPathFiles.Groups(1)
                                 NewList.Group = sdlf
                             Else
@@ -268,7 +269,6 @@ Partial Public Class frmMain
                             End If
                             ' Sub-items must keep this order, because Timer1_Tick reads column 2
                             ' (key path) and column 10 (LMorCU) by index.
-                            NewList = lvwPathFiles.Items.Add(DisPlayName)
                             NewList.Tag = DisplayIcon
                             Dim item = New ListViewItem.ListViewSubItem()
                             item.Text = DisplayIcon
@@ -313,6 +313,7 @@ Partial Public Class frmMain
                             NewList.SubItems.Add(item)
 
                         Else
+                            NewList = lvwPathFiles.Items.Add(DisPlayName)
                             If NewC <> "1" Then
                                 NewEntryCount = NewEntryCount + 1
 
@@ -343,7 +344,6 @@ Partial Public Class frmMain
                                 End If
                             End If
 ender:
-                            NewList = lvwPathFiles.Items.Add(DisPlayName)
                             NewList.Tag = Stripper(UninstallString)
                             Dim item = New ListViewItem.ListViewSubItem()
                             item.Text = DisplayIcon
@@ -389,6 +389,7 @@ ender:
                         End If
 
                     Else
+                        NewList = lvwPathFiles.Items.Add(DisPlayName)
 
                         If NewC <> "1" Then
                             NewEntryCount = NewEntryCount + 1
@@ -414,8 +415,6 @@ ender:
                                 NewList.Group = sdlf
                             End If
                         End If
-
-                        NewList = lvwPathFiles.Items.Add(DisPlayName)
 
                         ' Entries without a DisplayIcon value always use the bundled icon as the
                         ' row image.

@@ -129,18 +129,15 @@ Partial Public Class frmMain
 
                             ' InStr returns a position, or 0 when the text is absent, and Or
                             ' combines the positions bitwise, so any nonzero result counts as
-                            ' True. Inside the outer filter this test always holds, so group 2 is
-                            ' always set first here. The SystemComponent test below then replaces
-                            ' it with group 1 or group 0.
+                            ' True. Inside the outer filter this test always holds, so the entry
+                            ' goes to group 2 and the SystemComponent test is not reached.
                             If InStr(LCase(DisPlayName), "hotfix") Or InStr(LCase(DisPlayName), "security update") Or InStr(LCase(DisPlayName), "update") Then
                                 ' Group indexes are fixed: 0 holds ordinary entries, 1 holds
                                 ' entries with SystemComponent = 1, and 2 holds hotfixes and
                                 ' updates. Groups(2) needs at least three groups to exist.
                                 Dim GroupA As ListViewGroup = lvwPathFiles.Groups(2)
                                 itmx.Group = GroupA
-                            End If
-
-                            If Me.SystemComponent = 1 Then
+                            ElseIf Me.SystemComponent = 1 Then
                                 ' This doesn't seem to be working either like I thought it would
                                 Dim GroupA As ListViewGroup = lvwPathFiles.Groups(1)
                                 itmx.Group = GroupA
@@ -489,14 +486,12 @@ Partial Public Class frmMain
 
                             End If
 
-                            ' Inside the outer filter this test always holds. The SystemComponent
-                            ' test below then replaces group 2 with group 1 or group 0.
+                            ' Inside the outer filter this test always holds, so the entry goes to
+                            ' group 2 and the SystemComponent test is not reached.
                             If InStr(LCase(DisPlayName), "hotfix") Or InStr(LCase(DisPlayName), "security update") Or InStr(LCase(DisPlayName), "update") Then
                                 Dim GroupA As ListViewGroup = lvwPathFiles.Groups(2)
                                 itmx.Group = GroupA
-                            End If
-
-                            If Me.SystemComponent = 1 Then
+                            ElseIf Me.SystemComponent = 1 Then
                                 ' This doesn't seem to be working either like I thought it would
                                 Dim GroupA As ListViewGroup = lvwPathFiles.Groups(1)
                                 itmx.Group = GroupA

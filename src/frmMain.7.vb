@@ -107,10 +107,10 @@ Partial Public Class frmMain
                 ' are decimal, so 45300 bytes shows as "45.3 KB" and 2500000 as "2.5 MB".
                 If DirectorySize < 1000 Then
                     DirectorySize = DirectorySize + " B"
-                ElseIf DirectorySize >= 1000 And DirectorySize < 100000 Then
+                ElseIf DirectorySize >= 1000 And DirectorySize < 1000000 Then
                     DirectorySize = Format(DirectorySize / 1000, "###.##")
                     DirectorySize = DirectorySize + " KB"
-                ElseIf DirectorySize >= 100000 Then
+                ElseIf DirectorySize >= 1000000 Then
                     DirectorySize = Format(DirectorySize / 1000000, "###.##")
                     DirectorySize = DirectorySize + " MB"
                 End If

@@ -13,7 +13,7 @@ Public Class BackupAndRestoreTests
     <Fact>
     Public Sub BackupRegistrySavesItAndRestoreRegistryBringsItBack()
         Programs.StandInsOnPath()
-        Dim BackupFile = Path.Combine(Path.GetTempPath(), "cleanse-test-backup.reg")
+        Dim BackupFile = Path.Combine(Path.GetTempPath(), "cleanse test backup.reg")
         File.Delete(BackupFile)
         Dim OnDisk = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".mono", "registry", "CurrentUser", "software", "cleansetests", "regbackup", "values.xml")
         SaveColour("before")

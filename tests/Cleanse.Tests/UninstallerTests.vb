@@ -45,6 +45,9 @@ Public Class UninstallerTests
             Entries.Add(Registry.CurrentUser, "CleanseTestAlpha", "DisplayName", "Cleanse Test Alpha", "UninstallString", "/bin/true", "Publisher", "Alpha Ltd",
                         "HelpLink", "http://help.example", "InstallDate", "20240115", "InstallLocation", Folder)
             Entries.Add(Registry.CurrentUser, "CleanseTestBeta", "DisplayName", "Cleanse Test Beta", "UninstallString", "/bin/true")
+            Dim Other = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "CleanseTestOtherFolder")).FullName
+            File.WriteAllBytes(Path.Combine(Other, "data.bin"), New Byte(1499) {})
+            Entries.Add(Registry.CurrentUser, "CleanseTestGamma", "DisplayName", "Cleanse Test Gamma", "UninstallString", "/bin/true", "InstallLocation", Other)
             Ui.Run(Sub()
                        Dim Main = Ui.MainWindow()
                        Main.ActionButtonElement3.PerformClick()
@@ -58,7 +61,41 @@ Public Class UninstallerTests
                        Assert.Equal("15/01/2024", Main.TextBox3.Text)
                        Assert.True(Waiting.Until(Function() Main.TextBox4.Text = "2.5 KB"), Main.TextBox4.Text)
                        Assert.Equal("2.5 KB", Registry.CurrentUser.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha").GetValue("DirectorySize"))
+                       ' A size worked out for one row is neither shown for nor kept in the row selected next.
+                       Row(Main, "Cleanse Test Gamma").Selected = True
+                       Assert.True(Waiting.Until(Function() Main.DirectorySize = "1.5 KB"))
+                       Row(Main, "Cleanse Test Alpha").Selected = True
+                       Assert.True(Waiting.Until(Function() Not Main.Timer1.Enabled))
+                       Assert.Equal("2.5 KB", Main.TextBox4.Text)
+                       Assert.Equal("2.5 KB", Registry.CurrentUser.OpenSubKey(UninstallEntries.UninstallKey & "CleanseTestAlpha").GetValue("DirectorySize"))
                    End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HotfixAndHiddenEntriesKeepTheirGroupIconAndNewColour()
+        Dim Icons = Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "C:", "CleanseTestIcons")).FullName
+        File.WriteAllBytes(Path.Combine(Icons, "app.ico"), {})
+        Using Entries As New UninstallEntries
+            Entries.Add(Registry.CurrentUser, "CleanseTestHotfixIcon", "DisplayName", "Cleanse Test Hotfix KB2", "UninstallString", "/bin/true", "DisplayIcon", "C:/CleanseTestIcons/app.ico")
+            Entries.Add(Registry.CurrentUser, "CleanseTestHotfixGone", "DisplayName", "Cleanse Test Hotfix KB3", "UninstallString", "C:/CleanseTestIcons/uninst.exe", "DisplayIcon", "C:/CleanseTestIcons/gone.ico")
+            Entries.Add(Registry.CurrentUser, "CleanseTestHidden", "DisplayName", "Cleanse Test Hidden", "UninstallString", "/bin/true", "DisplayIcon", "C:/CleanseTestIcons/app.ico", "SystemComponent", 1)
+            Try
+                Ui.Run(Sub()
+                           Dim Main = Ui.MainWindow()
+                           Main.TabControl1.SelectedIndex = 2
+                           Ui.Click(Main.TabControl1)
+                           Assert.Same(Main.lvwPathFiles.Groups(2), Row(Main, "Cleanse Test Hotfix KB2").Group)
+                           Assert.Equal("C:/CleanseTestIcons/uninst.exe", Row(Main, "Cleanse Test Hotfix KB3").SubItems(1).Text)
+                           Main.TabControl1.SelectedIndex = 4
+                           Ui.Click(Main.TabControl1)
+                           Assert.Same(Main.lvwPathFiles.Groups(1), Row(Main, "Cleanse Test Hidden").Group)
+                           Assert.Equal(Drawing.Color.Green, Row(Main, "Cleanse Test Hidden").ForeColor)
+                       End Sub)
+            Finally
+                Directory.Delete(Icons, True)
+                If Not Directory.EnumerateFileSystemEntries(Path.GetDirectoryName(Icons)).Any() Then Directory.Delete(Path.GetDirectoryName(Icons))
+            End Try
         End Using
     End Sub
 
