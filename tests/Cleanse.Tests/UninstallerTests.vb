@@ -77,7 +77,7 @@ Public Class UninstallerTests
         Dim Icons = Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "C:", "CleanseTestIcons")).FullName
         File.WriteAllBytes(Path.Combine(Icons, "app.ico"), {})
         Using Entries As New UninstallEntries
-            Entries.Add(Registry.CurrentUser, "CleanseTestHotfixIcon", "DisplayName", "Cleanse Test Hotfix KB2", "UninstallString", "/bin/true", "DisplayIcon", "C:/CleanseTestIcons/app.ico")
+            Entries.Add(Registry.CurrentUser, "CleanseTestHotfixIcon", "DisplayName", "Cleanse Test Hotfix KB2", "UninstallString", "/bin/true", "DisplayIcon", "C:/CleanseTestIcons/app.ico", "SystemComponent", 1)
             Entries.Add(Registry.CurrentUser, "CleanseTestHotfixGone", "DisplayName", "Cleanse Test Hotfix KB3", "UninstallString", "C:/CleanseTestIcons/uninst.exe", "DisplayIcon", "C:/CleanseTestIcons/gone.ico")
             Entries.Add(Registry.CurrentUser, "CleanseTestHidden", "DisplayName", "Cleanse Test Hidden", "UninstallString", "/bin/true", "DisplayIcon", "C:/CleanseTestIcons/app.ico", "SystemComponent", 1)
             Try
@@ -85,10 +85,10 @@ Public Class UninstallerTests
                            Dim Main = Ui.MainWindow()
                            Main.TabControl1.SelectedIndex = 2
                            Ui.Click(Main.TabControl1)
-                           Assert.Same(Main.lvwPathFiles.Groups(2), Row(Main, "Cleanse Test Hotfix KB2").Group)
                            Assert.Equal("C:/CleanseTestIcons/uninst.exe", Row(Main, "Cleanse Test Hotfix KB3").SubItems(1).Text)
                            Main.TabControl1.SelectedIndex = 4
                            Ui.Click(Main.TabControl1)
+                           Assert.Same(Main.lvwPathFiles.Groups(2), Row(Main, "Cleanse Test Hotfix KB2").Group)
                            Assert.Same(Main.lvwPathFiles.Groups(1), Row(Main, "Cleanse Test Hidden").Group)
                            Assert.Equal(Drawing.Color.Green, Row(Main, "Cleanse Test Hidden").ForeColor)
                        End Sub)
