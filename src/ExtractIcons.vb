@@ -8,10 +8,3 @@ Public Class ExtractIcons
         Return AddIconByFile(FileName, 0, Images)
     End Function
 End Class
-
-''' <summary>
-''' The uninstall lists' name for the same icon loader.
-''' </summary>
-Public Class FileIcons
-    Inherits frmMain.IconHandler
-End Class

@@ -19,15 +19,11 @@ Partial Public Class frmMain
     Public Sub ShowHotfixUpdates(ByVal RegistrysKeys As String)
         ' 12-11-06: Added a filter for tracking those entries that are marked as
         ' 'SystemComponents', e.g. 'FreeImageProgram
-        Dim X As New FileIcons
         Dim KeyCount As Integer
         Dim i As Integer
         Dim itmx As ListViewItem
         Dim SysKeys() As String
-        Dim tmpdate As Date
-        Dim zz As Integer
-        Dim aa As Integer
-        tmpdate = CDate(Now.ToShortDateString)
+        Dim EntryIndex As Integer
 
         ' Items are cleared only when RefreshListing is 1, and the flag is reset at once. Without
         ' it, a second call appends to the existing list and duplicates entries.
@@ -41,9 +37,8 @@ Partial Public Class frmMain
         KeyCount = 0
         ' The counters restart on every call, so they describe only the key scanned by this call.
         NewEntryCount = 0
-        zz = 0
         numberofentries = 0
-        aa = 0 'The number for the total amount of applications on the system
+        EntryIndex = 0 'The number for the total amount of applications on the system
         ModReg.GetRootKeyAndPath(RegistrysKeys, RootKey, strPath)
         SysKeys = (ModReg.GetAllKeys(RootKey, strPath))
         'We need to change the key values in case we want to save those items listings as something different
@@ -99,10 +94,10 @@ Partial Public Class frmMain
                     If Trim(DisplayIcon) <> "" Then
 
                         DisplayIcon = Stripper(DisplayIcon)
-                        ' aa is the entry's position among the entries listed by this call.
+                        ' EntryIndex is the entry's position among the entries listed by this call.
                         ' KeysPath must already hold a slot at that index. It is set before the
                         ' file check, so it covers both icon branches.
-                        KeysPath(aa) = strPath
+                        KeysPath(EntryIndex) = strPath
 
                         ' The same stripped path is checked here and stored in the Tag, so the
                         ' icon loader gets a path that existed at scan time.
@@ -301,7 +296,7 @@ Partial Public Class frmMain
                         End If
 
                         'This part was added to customize the entry and help the DirectorySearcher file find the file names
-                        KeysPath(aa) = strPath
+                        KeysPath(EntryIndex) = strPath
 
                         ' In this branch the text column shows the stripped uninstall command,
                         ' while the Tag points to the default icon.
@@ -376,9 +371,9 @@ Partial Public Class frmMain
                         lvs.Text = Me.LMorCU
                         itmx.SubItems.Add(lvs)
                     End If
-                    ' aa advances for every entry that passes the name and uninstall test, whether
+                    ' EntryIndex advances for every entry that passes the name and uninstall test, whether
                     ' or not its icon file exists.
-                    aa = aa + 1
+                    EntryIndex = EntryIndex + 1
                 Else
                    
 
@@ -402,15 +397,11 @@ Partial Public Class frmMain
 
         ' 12-11-06: Added a filter for tracking those entries that are marked as
         ' 'SystemComponents', e.g. 'FreeImageProgram
-        Dim X As New FileIcons
         Dim KeyCount As Integer
         Dim i As Integer
         Dim itmx As ListViewItem
         Dim SysKeys() As String
-        Dim tmpdate As Date
-        Dim zz As Integer
-        Dim aa As Integer
-        tmpdate = CDate(Now.ToShortDateString)
+        Dim EntryIndex As Integer
 
         ' Items are cleared only when RefreshListing is 1. Otherwise new items are appended to the
         ' ones already listed.
@@ -423,9 +414,8 @@ Partial Public Class frmMain
         NewC = "0"
         KeyCount = 0
         NewEntryCount = 0
-        zz = 0
         numberofentries = 0
-        aa = 0 'The number for the total amount of applications on the system
+        EntryIndex = 0 'The number for the total amount of applications on the system
         ModReg.GetRootKeyAndPath(RegistrysKeys, RootKey, strPath)
         SysKeys = (ModReg.GetAllKeys(RootKey, strPath))
         'We need to change the key values in case we want to save those items listings as something different
@@ -467,9 +457,9 @@ Partial Public Class frmMain
                     If Trim(DisplayIcon) <> "" Then
 
                         DisplayIcon = Stripper(DisplayIcon)
-                        ' aa is the entry's position among the entries listed by this call, and
+                        ' EntryIndex is the entry's position among the entries listed by this call, and
                         ' KeysPath must hold a slot at that index.
-                        KeysPath(aa) = strPath
+                        KeysPath(EntryIndex) = strPath
 
                         If File.Exists(DisplayIcon) Then
 
@@ -646,7 +636,7 @@ Partial Public Class frmMain
                         End If
 
                         'This part was added to customize the entry and help the DirectorySearcher file find the file names
-                        KeysPath(aa) = strPath
+                        KeysPath(EntryIndex) = strPath
 
                         DisplayIcon = CStr(stripper2(UninstallString))
 
@@ -718,7 +708,7 @@ Partial Public Class frmMain
                         lvs.Text = Me.LMorCU
                         itmx.SubItems.Add(lvs)
                     End If
-                    aa = aa + 1
+                    EntryIndex = EntryIndex + 1
                 Else
 
 

@@ -265,31 +265,31 @@ Partial Public Class frmMain
         Try
             Dim sr As StreamReader
             sr = New StreamReader(AppPath & "\LangFiles\" & Lang)
-            Dim rr As String
-            rr = Nothing
+            Dim Line As String
+            Line = Nothing
             Dim col As New Collection
             Try
-                rr = sr.ReadLine
+                Line = sr.ReadLine
 
-                Do Until rr Is Nothing
+                Do Until Line Is Nothing
                     ' A semicolon anywhere in a line marks it as a comment line and drops it, even
                     ' when it also holds "burn-".
-                    If InStr(rr, ";") Then
+                    If InStr(Line, ";") Then
 
                     Else
                         ' Lines containing "burn-" are kept in file order, and Remove(0, 5) below
                         ' strips those five characters, so the prefix must start the line.
-                        If InStr(rr, "burn-") Then
-                            ListBox4.Items.Add(rr)
+                        If InStr(Line, "burn-") Then
+                            ListBox4.Items.Add(Line)
                         End If
 
                     End If
-                    rr = sr.ReadLine
+                    Line = sr.ReadLine
                 Loop
 
                 sr.Close()
                 sr = Nothing
-                rr = Nothing
+                Line = Nothing
 
 
             Catch ex As Exception
@@ -319,9 +319,9 @@ Partial Public Class frmMain
         ComboBox1.Items.Add(ListBox4.Items(11).ToString.Remove(0, 5))
         ComboBox1.Items.Add(ListBox4.Items(12).ToString.Remove(0, 5))
 
-        DF = ListBox4.Items(13).ToString.Remove(0, 5)
-        EDF = ListBox4.Items(14).ToString.Remove(0, 5)
-        SDF = ListBox4.Items(15).ToString.Remove(0, 5)
+        ShredDoneMessage = ListBox4.Items(13).ToString.Remove(0, 5)
+        ShredErrorMessage = ListBox4.Items(14).ToString.Remove(0, 5)
+        ShredStoppedMessage = ListBox4.Items(15).ToString.Remove(0, 5)
 
         Label21.Text = ListBox4.Items(16).ToString.Remove(0, 5)
         Label22.Text = ListBox4.Items(17).ToString.Remove(0, 5)
@@ -330,7 +330,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ErrorProceso()
-        MsgBox(EDF, MsgBoxStyle.Exclamation)
+        MsgBox(ShredErrorMessage, MsgBoxStyle.Exclamation)
         Thread.Sleep(500)
         System.Windows.Forms.Application.DoEvents()
         Label20.Text = "0%"
@@ -360,7 +360,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Cancelled()
-        MsgBox(SDF, MsgBoxStyle.Exclamation)
+        MsgBox(ShredStoppedMessage, MsgBoxStyle.Exclamation)
 
         ' FreeDelete.Parar is set back to False here, before the next file is processed.
         FreeDelete.Parar = False
@@ -374,11 +374,8 @@ Partial Public Class frmMain
         If BurnFiles.Items.Count = 0 Then Exit Sub
 
         With BurnFiles
-            ' The cases compare against plain numbers, so 0, 3, 7 and 11 must equal the underlying
-            ' values of the Method members assigned in ComboBox1_SelectedIndexChanged, or no
-            ' branch runs and nothing is shredded.
             Select Case Metodo
-                Case Is = 0
+                Case Is = Method.Sencillo
                     For Each ITEM As ListViewItem In .Items.Cast(Of ListViewItem).ToArray()
                         ' A new FreeDelete is created for every item, so the four handlers are
                         ' attached to each instance in turn.
@@ -407,13 +404,13 @@ Partial Public Class frmMain
                         ' The stop flag is read only after a file finishes, so cancelling never
                         ' interrupts a file midway.
                         If StopDelete = True Then
-                            MsgBox(SDF, MsgBoxStyle.Exclamation)
+                            MsgBox(ShredStoppedMessage, MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
 
                     Next
-                    MsgBox(DF, MsgBoxStyle.Information)
-                Case Is = 3
+                    MsgBox(ShredDoneMessage, MsgBoxStyle.Information)
+                Case Is = Method.US_Air_Force
                     For Each ITEM As ListViewItem In .Items.Cast(Of ListViewItem).ToArray()
                         Borrar = New FreeDelete(ITEM.Text)
 
@@ -436,13 +433,13 @@ Partial Public Class frmMain
                         Label23.Text = ProgressBar3.Value & "%"
 
                         If StopDelete = True Then
-                            MsgBox(SDF, MsgBoxStyle.Exclamation)
+                            MsgBox(ShredStoppedMessage, MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
 
                     Next
-                    MsgBox(DF, MsgBoxStyle.Information)
-                Case Is = 7
+                    MsgBox(ShredDoneMessage, MsgBoxStyle.Information)
+                Case Is = Method.German_VSITR
                     For Each ITEM As ListViewItem In .Items.Cast(Of ListViewItem).ToArray()
                         Borrar = New FreeDelete(ITEM.Text)
 
@@ -465,7 +462,7 @@ Partial Public Class frmMain
                         Label23.Text = ProgressBar3.Value & "%"
 
                         If StopDelete = True Then
-                            MsgBox(SDF, MsgBoxStyle.Exclamation)
+                            MsgBox(ShredStoppedMessage, MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
 
@@ -478,8 +475,8 @@ Partial Public Class frmMain
 
                         Next
                     End If
-                    MsgBox(DF, MsgBoxStyle.Information)
-                Case Is = 11
+                    MsgBox(ShredDoneMessage, MsgBoxStyle.Information)
+                Case Is = Method.Peter_Gutmann_Lite
                     For Each ITEM As ListViewItem In .Items.Cast(Of ListViewItem).ToArray()
                         Borrar = New FreeDelete(ITEM.Text)
 
@@ -504,11 +501,11 @@ Partial Public Class frmMain
                         Label23.Text = ProgressBar3.Value & "%"
 
                         If StopDelete = True Then
-                            MsgBox(SDF, MsgBoxStyle.Exclamation)
+                            MsgBox(ShredStoppedMessage, MsgBoxStyle.Exclamation)
                             Exit Sub
                         End If
                     Next
-                    MsgBox(DF, MsgBoxStyle.Information)
+                    MsgBox(ShredDoneMessage, MsgBoxStyle.Information)
 
             End Select
         End With

@@ -19,7 +19,7 @@ Partial Public Class frmMain
         Dim objStringBuilder = New StringBuilder(enumDirectoryPathLength)
         ' The return value is not checked; if the path needs more room than the buffer size, the
         ' builder stays empty and "" is returned.
-        Dim intRetVal = GetShortPathName(strPath, objStringBuilder, enumDirectoryPathLength)
+        GetShortPathName(strPath, objStringBuilder, enumDirectoryPathLength)
         Return objStringBuilder.ToString
     End Function
 
@@ -30,7 +30,7 @@ Partial Public Class frmMain
     Public Function GetLongPathName(ByVal strPath As String, Optional ByVal enumDirectoryPathLength As DirectoryPathLength = DirectoryPathLength.WindowsXP) As String
         Dim objStringBuilder = New StringBuilder(enumDirectoryPathLength)
         ' Same buffer rule as GetShortPathName: a result longer than the buffer comes back as "".
-        Dim intRetVal = GetLongPathName(strPath, objStringBuilder, enumDirectoryPathLength)
+        GetLongPathName(strPath, objStringBuilder, enumDirectoryPathLength)
         Return objStringBuilder.ToString
     End Function
 
@@ -82,8 +82,7 @@ Partial Public Class frmMain
         Dim SNum As Object = InStr(tempentry, ".")
         ' A name with no dot gives SNum = 0, so Remove gets -1 and throws into FLoadError.
         entry = tempentry.ToString.Remove(SNum - 1, Len(tempentry) - SNum + 1)
-        Dim qwe = AutoFindEntry(entry)
-        If qwe = True Then
+        If AutoFindEntry(entry) = True Then
             If Trim(lbDisplayName.Text) = "" Then
                 Return Nothing
             Else
@@ -105,13 +104,13 @@ FLoadError:
         Dim keyname As Object
         Dim handler As frmMain.IconHandler
         Dim iconIndex As Integer
-        Dim asd As Boolean = False
+        Dim Found As Boolean = False
 
         ' Matching is by substring, and the loop does not stop at the first hit, so the last
         ' matching item's values are the ones left on screen.
         For I As Object = 0 To Me.lvwPathFiles.Items.Count - 1
             If InStr(lvwPathFiles.Items.Item(I).Text, EntryName) Then
-                asd = True
+                Found = True
                 TextBox2.Text = lvwPathFiles.Items.Item(I).SubItems.Item(2).Text
                 InstallLocation = lvwPathFiles.Items.Item(I).SubItems.Item(8).Text
                 If Trim(InstallLocation) = "" Then InstallLocation = "NOT AVAILABLE"
@@ -171,7 +170,7 @@ FLoadError:
                 Button1.Visible = True
             End If
         Next
-        Return asd
+        Return Found
     End Function
 
     Public Sub Langu()
@@ -201,8 +200,8 @@ FLoadError:
             GetNativeSystemInfo(Info)
 
             ' Check the processor architecture.
-            If ((Info.wProcessorArchitecture = 9) Or _
-                (Info.wProcessorArchitecture = 6)) Then
+            If ((Info.wProcessorArchitecture = PROCESSOR_ARCHITECTURE_AMD64) Or _
+                (Info.wProcessorArchitecture = PROCESSOR_ARCHITECTURE_IA64)) Then
 
                 returnValue = True
             End If
@@ -212,8 +211,6 @@ FLoadError:
     End Function
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim rp As New System.Security.Permissions.RegistryPermission(Security.Permissions.RegistryPermissionAccess.AllAccess, "HKEY_LOCAL_MACHINE\SOFTWARE\")
-        Dim rp2 As New System.Security.Permissions.RegistryPermission(Security.Permissions.RegistryPermissionAccess.AllAccess, "HKEY_CURRENT_USER\Software\")
         LanLoaded = False
         ' Lang must be read here before LoadLang uses it further down.
         Langu()

@@ -25,64 +25,64 @@ Partial Public Class frmMain
         mySearchText = LCase(mySearchText)
 
         ' Each source row needs at least 11 subitems (0 to 10), or the copy throws.
-        For aa = bb To lvwPathFiles.Items.Count - 1 Step 1
+        For SearchRow = SearchStartRow To lvwPathFiles.Items.Count - 1 Step 1
             ' InStr = 1 accepts only names that begin with the search text. Both sides are
             ' lowercased, so matching ignores case.
-            If InStr(LCase(lvwPathFiles.Items(aa).SubItems(0).Text), mySearchText, CompareMethod.Text) = 1 Then
+            If InStr(LCase(lvwPathFiles.Items(SearchRow).SubItems(0).Text), mySearchText, CompareMethod.Text) = 1 Then
 
-                li = lvwPathFiles2.Items.Add(lvwPathFiles.Items(aa).SubItems(0).Text)
+                li = lvwPathFiles2.Items.Add(lvwPathFiles.Items(SearchRow).SubItems(0).Text)
                 li.Tag = DisplayIcon
 
                 lis = New ListViewItem.ListViewSubItem
-                lis.Text = lvwPathFiles.Items(aa).SubItems(1).Text
+                lis.Text = lvwPathFiles.Items(SearchRow).SubItems(1).Text
                 li.SubItems.Add(lis)
 
                 lis = New ListViewItem.ListViewSubItem
-                lis.Text = lvwPathFiles.Items(aa).SubItems(2).Text
+                lis.Text = lvwPathFiles.Items(SearchRow).SubItems(2).Text
                 li.SubItems.Add(lis)
 
                 lis = New ListViewItem.ListViewSubItem
-                lis.Text = lvwPathFiles.Items(aa).SubItems(3).Text
+                lis.Text = lvwPathFiles.Items(SearchRow).SubItems(3).Text
                 li.SubItems.Add(lis)
 
                 lis = New ListViewItem.ListViewSubItem
-                lis.Text = lvwPathFiles.Items(aa).SubItems(4).Text
+                lis.Text = lvwPathFiles.Items(SearchRow).SubItems(4).Text
                 li.SubItems.Add(lis)
 
                 lis = New ListViewItem.ListViewSubItem
-                lis.Text = lvwPathFiles.Items(aa).SubItems(5).Text
+                lis.Text = lvwPathFiles.Items(SearchRow).SubItems(5).Text
                 li.SubItems.Add(lis)
 
                 lis = New ListViewItem.ListViewSubItem
-                lis.Text = lvwPathFiles.Items(aa).SubItems(6).Text
+                lis.Text = lvwPathFiles.Items(SearchRow).SubItems(6).Text
                 li.SubItems.Add(lis)
 
                 lis = New ListViewItem.ListViewSubItem
-                lis.Text = lvwPathFiles.Items(aa).SubItems(7).Text
+                lis.Text = lvwPathFiles.Items(SearchRow).SubItems(7).Text
                 li.SubItems.Add(lis)
 
                 lis = New ListViewItem.ListViewSubItem
-                lis.Text = lvwPathFiles.Items(aa).SubItems(8).Text
+                lis.Text = lvwPathFiles.Items(SearchRow).SubItems(8).Text
                 li.SubItems.Add(lis)
 
                 lis = New ListViewItem.ListViewSubItem
-                lis.Text = lvwPathFiles.Items(aa).SubItems(9).Text
+                lis.Text = lvwPathFiles.Items(SearchRow).SubItems(9).Text
                 li.SubItems.Add(lis)
 
                 lis = New ListViewItem.ListViewSubItem
-                lis.Text = lvwPathFiles.Items(aa).SubItems(10).Text
+                lis.Text = lvwPathFiles.Items(SearchRow).SubItems(10).Text
                 li.SubItems.Add(lis)
 
                 ' Column 11 stores the source row index, so a result can be mapped back to its row
                 ' in lvwPathFiles.
                 lis = New ListViewItem.ListViewSubItem
-                lis.Text = aa
+                lis.Text = SearchRow
                 li.SubItems.Add(lis)
 
             End If
 
         Next
-        GetMyIcons(aa)
+        GetMyIcons(SearchRow)
     End Function
 
     Sub GetDirSize()

@@ -146,22 +146,21 @@ Partial Public Class frmMain
     ''' disables the timer.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim tempIndex = SelIndex
         Dim RegKeys As RegistryKey
         ' Column 10 holds LMorCU; any text containing "local" selects HKLM, anything else HKCU.
-        If InStr(LCase(lvwPathFiles.Items(tempIndex).SubItems(10).Text), "local") <> 0 Then
+        If InStr(LCase(lvwPathFiles.Items(SelIndex).SubItems(10).Text), "local") <> 0 Then
             RegKeys = Registry.LocalMachine
         Else
             RegKeys = Registry.CurrentUser
         End If
         ' Column 2 holds the entry's key path, as written by ShowSysHidden.
-        RegLoc = lvwPathFiles.Items(tempIndex).SubItems(2).Text
-        Dim newrepsizeact As String
-        newrepsizeact = GetSettingString(RegKeys, RegLoc, "DirectorySize", False)
+        RegLoc = lvwPathFiles.Items(SelIndex).SubItems(2).Text
+        Dim KeptSize As String
+        KeptSize = GetSettingString(RegKeys, RegLoc, "DirectorySize", False)
 
         ' A size already kept in the entry's key is shown as it is.
-        If Trim(newrepsizeact) <> "" Then
-            TextBox4.Text = newrepsizeact
+        If Trim(KeptSize) <> "" Then
+            TextBox4.Text = KeptSize
             Timer1.Enabled = False
             Thread.Abort()
             Exit Sub
@@ -186,10 +185,8 @@ Partial Public Class frmMain
     ''' from the standard list.
     ''' </summary>
     Sub ShowSysHidden(ByVal RegistrysKeys As String)
-        Dim RegMan As New FileIcons
         Dim NewList As ListViewItem
         Dim NewKeys As String()
-        Dim DateSt As Date = Now.ToShortDateString
         Dim I As Integer, LC As Integer, p As Integer
         ' RefreshListing = 1 is a one-shot request to clear the list before this scan.
         If RefreshListing = 1 Then
@@ -254,14 +251,11 @@ Partial Public Class frmMain
                             End If
 
                             If InStr(LCase(DisPlayName), "hotfix") Or InStr(LCase(DisPlayName), "security update") Or InStr(LCase(DisPlayName), "update") Then
-                                Dim sdlf = lvwPathFiles.Groups(2)
-                                NewList.Group = sdlf
+                                NewList.Group = lvwPathFiles.Groups(2)
                             ElseIf SystemComponent = 1 Then
-                                Dim sdlf = lvwPathFiles.Groups(1)
-                                NewList.Group = sdlf
+                                NewList.Group = lvwPathFiles.Groups(1)
                             Else
-                                Dim sdlf = lvwPathFiles.Groups(0)
-                                NewList.Group = sdlf
+                                NewList.Group = lvwPathFiles.Groups(0)
                                 If LCase(DisPlayName) = "soundmax" Then
 
 
@@ -327,8 +321,7 @@ Partial Public Class frmMain
                             DisplayIcon = Stripper(UninstallString)
 
                             If InStr(LCase(DisPlayName), "hotfix") Or InStr(LCase(DisPlayName), "security update") Or InStr(LCase(DisPlayName), "update") Then
-                                Dim sdlf = lvwPathFiles.Groups(2)
-                                NewList.Group = sdlf
+                                NewList.Group = lvwPathFiles.Groups(2)
                                 ' Names containing "update", which also covers "hotfix" and
                                 ' "security update" entries that include it, skip the
                                 ' SystemComponent grouping.
@@ -336,11 +329,9 @@ Partial Public Class frmMain
                             Else
 
                                 If SystemComponent = 1 Then
-                                    Dim sdlf = lvwPathFiles.Groups(1)
-                                    NewList.Group = sdlf
+                                    NewList.Group = lvwPathFiles.Groups(1)
                                 Else
-                                    Dim sdlf = lvwPathFiles.Groups(0)
-                                    NewList.Group = sdlf
+                                    NewList.Group = lvwPathFiles.Groups(0)
                                 End If
                             End If
 ender:
@@ -404,15 +395,12 @@ ender:
                         ' the bundled icon.
                         DisplayIcon = stripper2(UninstallString)
                         If InStr(LCase(DisPlayName), "hotfix") Or InStr(LCase(DisPlayName), "security update") Or InStr(LCase(DisPlayName), "update") Then
-                            Dim sdlf = lvwPathFiles.Groups(2)
-                            NewList.Group = sdlf
+                            NewList.Group = lvwPathFiles.Groups(2)
                         Else
                             If SystemComponent = 1 Then
-                                Dim sdlf = lvwPathFiles.Groups(1)
-                                NewList.Group = sdlf
+                                NewList.Group = lvwPathFiles.Groups(1)
                             Else
-                                Dim sdlf = lvwPathFiles.Groups(0)
-                                NewList.Group = sdlf
+                                NewList.Group = lvwPathFiles.Groups(0)
                             End If
                         End If
 

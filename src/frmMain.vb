@@ -21,8 +21,8 @@ Partial Public Class frmMain
     Dim HelpTemp As String
     Dim DateTemp As String
     Dim SizeTemp As String
-    Public aa As Integer
-    Public bb As Integer
+    Public SearchRow As Integer
+    Public SearchStartRow As Integer
     Public IconFile As String
     Private imageList5 As ImageList
     Public CurrentUser As Boolean
@@ -47,9 +47,9 @@ Partial Public Class frmMain
     Dim SelectedEntry As Integer
     Public drivesize As Double
     Dim SelIndexJunk As Integer
-    Public DF As String
-    Public EDF As String
-    Public SDF As String
+    Public ShredDoneMessage As String
+    Public ShredErrorMessage As String
+    Public ShredStoppedMessage As String
     ''' <summary>
     ''' These are the processor architecture codes Windows returns in SYSTEM_INFO: 0 for 32-bit x86,
     ''' 6 for Itanium and 9 for x64.
