@@ -389,36 +389,36 @@ NoFind:
     ''' keys with no subkeys. Column 2 holds the full store path and column 3 the original hive,
     ''' found by searching that path.
     ''' </summary>
-    Private Function GetDisabled(ByVal vall As String) As Integer
+    Private Function GetDisabled(ByVal KeyPath As String) As Integer
         Dim DisList As System.Windows.Forms.ListViewItem
         Dim DisSubItem As ListViewItem.ListViewSubItem
         Dim RegKeys As RegistryKey
         Dim strSubKeys() As String
         Dim i, j As Integer
         Dim SavePath As String
-        Dim HMM As RegistryKey
+        Dim StoreKey As RegistryKey
         Dim strPath As String
 
         strPath = "Software\Startup Defender"
         ' Creating the root store key first keeps the OpenSubKey below from returning Nothing on
         ' the first run; deeper keys come from GetSubKeyNames and so exist.
-        HMM = Registry.CurrentUser.CreateSubKey("Software\Startup Defender")
+        StoreKey = Registry.CurrentUser.CreateSubKey("Software\Startup Defender")
 
 
-        RegKeys = Registry.CurrentUser.OpenSubKey(vall, True)
+        RegKeys = Registry.CurrentUser.OpenSubKey(KeyPath, True)
 
         Dim SubKeyNames As String() = RegKeys.GetSubKeyNames()
         ' The loop runs one step past the end; the If keeps that last pass from indexing.
         For j = 0 To SubKeyNames.Length
             If j < SubKeyNames.Length Then
                 Dim sName As String = SubKeyNames(j)
-                GetDisabled(vall & "\" & sName)
+                GetDisabled(KeyPath & "\" & sName)
             End If
         Next
 
         ' Values on a key that has subkeys are never listed.
         If RegKeys.SubKeyCount = 0 Then
-            RegKeys = Registry.CurrentUser.OpenSubKey(vall, True)
+            RegKeys = Registry.CurrentUser.OpenSubKey(KeyPath, True)
 
             If (RegKeys Is Nothing = False) Then
                 strSubKeys = RegKeys.GetValueNames()
@@ -432,17 +432,17 @@ NoFind:
                 ' Checked is left False, which ItemCheck and delete read as a disabled entry.
                 DisList = startList.Items.Add(strSubKeys(i), i)
                 DisSubItem = New ListViewItem.ListViewSubItem
-                DisSubItem.Text = GetSettingString(Registry.CurrentUser, vall, strSubKeys(i), False)
+                DisSubItem.Text = GetSettingString(Registry.CurrentUser, KeyPath, strSubKeys(i), False)
                 DisList.SubItems.Add(DisSubItem)
-                DisList.SubItems.Add(vall)
+                DisList.SubItems.Add(KeyPath)
 
-                ' vall contains the original hive name as a path segment, e.g. "Software\Startup
+                ' KeyPath contains the original hive name as a path segment, e.g. "Software\Startup
                 ' Defender\HKEY_CURRENT_USER\software\...".
-                If InStr(vall, "CURRENT") Then
+                If InStr(KeyPath, "CURRENT") Then
                     SavePath = "HKEY_CURRENT_USER\"
-                ElseIf InStr(vall, "LOCAL_MACHINE") <> 0 Then
+                ElseIf InStr(KeyPath, "LOCAL_MACHINE") <> 0 Then
                     SavePath = "HKEY_LOCAL_MACHINE\"
-                ElseIf InStr(vall, "HKEY_USER") <> 0 Then
+                ElseIf InStr(KeyPath, "HKEY_USER") <> 0 Then
                     SavePath = "HKEY_USER\"
                 End If
                 DisList.SubItems.Add(SavePath)
@@ -458,13 +458,13 @@ NoKeys:
     ''' Writes a disabled entry back to its original key as REG_SZ, or moves a Start menu file back;
     ''' the store copy is removed separately by RemoveDisabled.
     ''' </summary>
-    Public Function ReEnable(ByVal SeleNdx As Integer)
+    Public Function ReEnable(ByVal SelectIndex As Integer)
         Dim ReEnLocation As String
         Dim RootKey As RegistryKey
-        If startList.Items(SeleNdx).SubItems(2).Text = "Start menu" Then
-            Call ReEnFolder(SeleNdx)
+        If startList.Items(SelectIndex).SubItems(2).Text = "Start menu" Then
+            Call ReEnFolder(SelectIndex)
         Else
-            ReEnLocation = startList.Items(SeleNdx).SubItems(3).Text
+            ReEnLocation = startList.Items(SelectIndex).SubItems(3).Text
 
 
             If InStr(ReEnLocation, "CURRENT") Then
@@ -473,22 +473,22 @@ NoKeys:
                 ' Defender\HKEY_CURRENT_USER\software\Microsoft\Windows\CurrentVersion\Run"
                 ' becomes "software\Microsoft\Windows\CurrentVersion\Run". The count must match
                 ' the prefix Disable writes.
-                strPath = startList.Items(SeleNdx).SubItems(2).Text.Substring(44, Len(startList.Items(SeleNdx).SubItems(2).Text) - 44)
+                strPath = startList.Items(SelectIndex).SubItems(2).Text.Substring(44, Len(startList.Items(SelectIndex).SubItems(2).Text) - 44)
                 RootKey = Registry.CurrentUser
             ElseIf InStr(ReEnLocation, "MACHINE") Then
                 ' 45 is the same prefix with "HKEY_LOCAL_MACHINE\" (19 characters) in place of
                 ' "HKEY_CURRENT_USER\" (18).
-                strPath = startList.Items(SeleNdx).SubItems(2).Text.Substring(45, Len(startList.Items(SeleNdx).SubItems(2).Text) - 45)
+                strPath = startList.Items(SelectIndex).SubItems(2).Text.Substring(45, Len(startList.Items(SelectIndex).SubItems(2).Text) - 45)
                 RootKey = Registry.LocalMachine
             ElseIf InStr(ReEnLocation, "HKEY_USER") Then
-                strPath = startList.Items(SeleNdx).SubItems(2).Text.Substring(36, Len(startList.Items(SeleNdx).SubItems(2).Text) - 36)
+                strPath = startList.Items(SelectIndex).SubItems(2).Text.Substring(36, Len(startList.Items(SelectIndex).SubItems(2).Text) - 36)
                 RootKey = Registry.Users
             End If
 
             Dim NewEntryName As String
             Dim NewEntryValue As String
-            NewEntryName = startList.Items(SeleNdx).SubItems(0).Text
-            NewEntryValue = startList.Items(SeleNdx).SubItems(1).Text
+            NewEntryName = startList.Items(SelectIndex).SubItems(0).Text
+            NewEntryValue = startList.Items(SelectIndex).SubItems(1).Text
             SaveSettingString(RootKey, strPath, NewEntryName, NewEntryValue, ModReg.SaveStringType.REG_SZ)
 
         End If
@@ -507,28 +507,28 @@ NoKeys:
         RegKeys.Close()
     End Function
 
-    Public Function RemoveEnabled(ByVal SeleNdx As Integer)
+    Public Function RemoveEnabled(ByVal SelectIndex As Integer)
         Dim ReEnLocation As String
         Dim RootKey As RegistryKey
-        If startList.Items(SeleNdx).SubItems(2).Text = "Start menu" Then
+        If startList.Items(SelectIndex).SubItems(2).Text = "Start menu" Then
         Else
-            ReEnLocation = startList.Items(SeleNdx).SubItems(3).Text
+            ReEnLocation = startList.Items(SelectIndex).SubItems(3).Text
 
             If InStr(ReEnLocation, "CURRENT") Then
-                strPath = startList.Items(SeleNdx).SubItems(2).Text.Substring(44, Len(startList.Items(SeleNdx).SubItems(2).Text) - 44)
+                strPath = startList.Items(SelectIndex).SubItems(2).Text.Substring(44, Len(startList.Items(SelectIndex).SubItems(2).Text) - 44)
                 RootKey = Registry.CurrentUser
             ElseIf InStr(ReEnLocation, "MACHINE") Then
-                strPath = startList.Items(SeleNdx).SubItems(2).Text.Substring(45, Len(startList.Items(SeleNdx).SubItems(2).Text) - 45)
+                strPath = startList.Items(SelectIndex).SubItems(2).Text.Substring(45, Len(startList.Items(SelectIndex).SubItems(2).Text) - 45)
                 RootKey = Registry.LocalMachine
             ElseIf InStr(ReEnLocation, "HKEY_USER") Then
-                strPath = startList.Items(SeleNdx).SubItems(2).Text.Substring(36, Len(startList.Items(SeleNdx).SubItems(2).Text) - 36)
+                strPath = startList.Items(SelectIndex).SubItems(2).Text.Substring(36, Len(startList.Items(SelectIndex).SubItems(2).Text) - 36)
                 RootKey = Registry.Users
             End If
 
             Dim NewEntryName As String
             Dim NewEntryValue As String
-            NewEntryName = startList.Items(SeleNdx).SubItems(0).Text
-            NewEntryValue = startList.Items(SeleNdx).SubItems(1).Text
+            NewEntryName = startList.Items(SelectIndex).SubItems(0).Text
+            NewEntryValue = startList.Items(SelectIndex).SubItems(1).Text
 
 
             SaveSettingString(RootKey, strPath, NewEntryName, NewEntryValue, ModReg.SaveStringType.REG_SZ)
@@ -540,27 +540,27 @@ NoKeys:
     ''' <summary>
     ''' Moves a run-key entry into the HKCU store, or hands Start menu rows to DisableFolder.
     ''' </summary>
-    Public Function Disable(ByVal SeliNdx As Integer)
+    Public Function Disable(ByVal SelectIndex As Integer)
         Dim Path1 As String
         Dim RootKey As RegistryKey
         Dim MeKey As RegistryKey
         With Me.startList
-            If .Items(SeliNdx).SubItems(2).Text = "Start menu" Then
-                Call DisableFolder(SeliNdx)
+            If .Items(SelectIndex).SubItems(2).Text = "Start menu" Then
+                Call DisableFolder(SelectIndex)
                 Exit Function
             End If
 
-            Path1 = .Items(SeliNdx).SubItems(3).Text
+            Path1 = .Items(SelectIndex).SubItems(3).Text
             ' A row listed from the store has the store path in column 2; disabling it deletes it
             ' from the store instead of copying it again.
             If InStr(Path1, "LOCAL_MACHINE") <> 0 Then
                 RootKey = Registry.LocalMachine
-                If InStr(.Items(SeliNdx).SubItems(2).Text, "Startup Defender") <> 0 Then
+                If InStr(.Items(SelectIndex).SubItems(2).Text, "Startup Defender") <> 0 Then
                     RootKey = Registry.CurrentUser
-                    MeKey = RootKey.OpenSubKey(.Items(SeliNdx).SubItems(2).Text, True)
+                    MeKey = RootKey.OpenSubKey(.Items(SelectIndex).SubItems(2).Text, True)
 
                     If (MeKey Is Nothing = False) Then
-                        MeKey.DeleteValue(.Items(SeliNdx).SubItems(0).Text)
+                        MeKey.DeleteValue(.Items(SelectIndex).SubItems(0).Text)
                         MeKey.Close()
                         MeKey = Nothing
                     Else
@@ -569,10 +569,10 @@ NoKeys:
 DController2:
 
                 Else
-                    Dim KeyX As RegistryKey = RootKey.OpenSubKey(.Items(SeliNdx).SubItems(2).Text, True)
+                    Dim KeyX As RegistryKey = RootKey.OpenSubKey(.Items(SelectIndex).SubItems(2).Text, True)
 
                     If KeyX Is Nothing = False Then
-                        KeyX.DeleteValue(.Items(SeliNdx).SubItems(0).Text)
+                        KeyX.DeleteValue(.Items(SelectIndex).SubItems(0).Text)
                         KeyX.Close()
                     Else
                         GoTo DController
@@ -584,7 +584,7 @@ DController:
                     ' Defender\HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Run,
                     ' the shape ReEnable and GetDisabled depend on. SetValue creates the key when
                     ' it is missing.
-                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Startup Defender\" & Path1 & .Items(SeliNdx).SubItems(2).Text, .Items(SeliNdx).SubItems(0).Text, .Items(SeliNdx).SubItems(1).Text)
+                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Startup Defender\" & Path1 & .Items(SelectIndex).SubItems(2).Text, .Items(SelectIndex).SubItems(0).Text, .Items(SelectIndex).SubItems(1).Text)
                 End If
             End If
 
@@ -595,11 +595,11 @@ DController:
                 Else
                     RootKey = Registry.Users
                 End If
-                If InStr(.Items(SeliNdx).SubItems(2).Text, "Startup Defender") <> 0 Then
+                If InStr(.Items(SelectIndex).SubItems(2).Text, "Startup Defender") <> 0 Then
                     RootKey = Registry.CurrentUser
-                    MeKey = RootKey.OpenSubKey(.Items(SeliNdx).SubItems(2).Text, True)
+                    MeKey = RootKey.OpenSubKey(.Items(SelectIndex).SubItems(2).Text, True)
                     If (MeKey Is Nothing = False) Then
-                        MeKey.DeleteValue(.Items(SeliNdx).SubItems(0).Text)
+                        MeKey.DeleteValue(.Items(SelectIndex).SubItems(0).Text)
                         MeKey.Close()
                         MeKey = Nothing
                     Else
@@ -607,18 +607,18 @@ DController:
                     End If
 DController3:
                 Else
-                    Dim KeyX As RegistryKey = RootKey.OpenSubKey(.Items(SeliNdx).SubItems(2).Text, True)
+                    Dim KeyX As RegistryKey = RootKey.OpenSubKey(.Items(SelectIndex).SubItems(2).Text, True)
                     If KeyX Is Nothing = False Then
-                        KeyX.DeleteValue(.Items(SeliNdx).SubItems(0).Text)
+                        KeyX.DeleteValue(.Items(SelectIndex).SubItems(0).Text)
                         KeyX.Close()
                     End If
-                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Startup Defender\" & Path1 & .Items(SeliNdx).SubItems(2).Text, .Items(SeliNdx).SubItems(0).Text, .Items(SeliNdx).SubItems(1).Text)
+                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Startup Defender\" & Path1 & .Items(SelectIndex).SubItems(2).Text, .Items(SelectIndex).SubItems(0).Text, .Items(SelectIndex).SubItems(1).Text)
                 End If
             End If
         End With
     End Function
 
-    Public Function DisableFolder(ByVal SeliNdx As Integer)
+    Public Function DisableFolder(ByVal SelectIndex As Integer)
         Dim UserName2 As String
         Dim UserName As String
 
@@ -627,20 +627,20 @@ DController3:
 
         ' Called from ItemCheck, Checked still holds the state before the click, so True moves the
         ' file into Disabled and False moves it back.
-        If startList.Items(SeliNdx).Checked = False Then
+        If startList.Items(SelectIndex).Checked = False Then
             ' Per-user paths contain the user name; All Users paths have it replaced.
-            If InStr(startList.Items(SeliNdx).SubItems(1).Text, UserName) Then
-                My.Computer.FileSystem.MoveFile(startList.Items(SeliNdx).SubItems(1).Text, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & startList.Items(SeliNdx).Text)
+            If InStr(startList.Items(SelectIndex).SubItems(1).Text, UserName) Then
+                My.Computer.FileSystem.MoveFile(startList.Items(SelectIndex).SubItems(1).Text, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & startList.Items(SelectIndex).Text)
             Else
-                My.Computer.FileSystem.MoveFile(startList.Items(SeliNdx).SubItems(1).Text, UserName2 & "\" & startList.Items(SeliNdx).Text)
+                My.Computer.FileSystem.MoveFile(startList.Items(SelectIndex).SubItems(1).Text, UserName2 & "\" & startList.Items(SelectIndex).Text)
             End If
         Else
-            If InStr(startList.Items(SeliNdx).SubItems(1).Text, UserName) Then
-                My.Computer.FileSystem.MoveFile(startList.Items(SeliNdx).SubItems(1).Text, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\Disabled\" & startList.Items(SeliNdx).Text)
+            If InStr(startList.Items(SelectIndex).SubItems(1).Text, UserName) Then
+                My.Computer.FileSystem.MoveFile(startList.Items(SelectIndex).SubItems(1).Text, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\Disabled\" & startList.Items(SelectIndex).Text)
                 ' The Disabled folder is marked hidden after each move.
                 IO.File.SetAttributes(Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\Disabled\", IO.FileAttributes.Hidden)
             Else
-                My.Computer.FileSystem.MoveFile(startList.Items(SeliNdx).SubItems(1).Text, UserName2 & "\Disabled\" & startList.Items(SeliNdx).Text)
+                My.Computer.FileSystem.MoveFile(startList.Items(SelectIndex).SubItems(1).Text, UserName2 & "\Disabled\" & startList.Items(SelectIndex).Text)
                 IO.File.SetAttributes(UserName2 & "\Disabled\", IO.FileAttributes.Hidden)
             End If
         End If
@@ -648,7 +648,7 @@ DController3:
 
     End Function
 
-    Public Function ReEnFolder(ByVal SeleNdx)
+    Public Function ReEnFolder(ByVal SelectIndex)
         Dim UserName2 As String
         Dim UserName As String
 
@@ -656,10 +656,10 @@ DController3:
         UserName2 = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
 
         ' Column 3 holds the user name only for the user's own Startup folder.
-        If InStr(startList.Items(SeleNdx).SubItems(3).Text, UserName) Then
-            My.Computer.FileSystem.MoveFile(startList.Items(SeleNdx).SubItems(1).Text, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & startList.Items(SeleNdx).Text)
+        If InStr(startList.Items(SelectIndex).SubItems(3).Text, UserName) Then
+            My.Computer.FileSystem.MoveFile(startList.Items(SelectIndex).SubItems(1).Text, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & startList.Items(SelectIndex).Text)
         Else
-            My.Computer.FileSystem.MoveFile(startList.Items(SeleNdx).SubItems(1).Text, UserName2 & "\" & startList.Items(SeleNdx).Text)
+            My.Computer.FileSystem.MoveFile(startList.Items(SelectIndex).SubItems(1).Text, UserName2 & "\" & startList.Items(SelectIndex).Text)
         End If
 
     End Function

@@ -188,7 +188,6 @@ Public Class wizard
         'Steps through Reg keys in Search path Checking If it is the string to find
         'Repeatedly Calls the search function for each SubKey
 
-        Dim SubPath As String
         Dim AllKeys() As String
         Dim strScanPath As String
         Dim strHive As String
@@ -256,7 +255,6 @@ Public Class wizard
     ''' </summary>
     Private Function cmdSearch() As Boolean
         'Main Command To initiate Search
-        Dim Index As Integer
 
         'If String is already in combo list Else add it
         If Me.cboFind.FindStringExact(Me.cboFind.Text) < 0 Then Me.cboFind.Items.Add(Me.cboFind.Text)
@@ -570,9 +568,7 @@ Public Class wizard
 
         Dim dirInfo As DirectoryInfo
         Dim fileInfo As FileInfo
-        Dim tester = Environment.SystemDirectory
-
-        If tester.IndexOf("\") <> -1 Then
+        If Environment.SystemDirectory.IndexOf("\") <> -1 Then
 
             Dim tmp() As String = Split(Environment.SystemDirectory, "\")
             ' GetPath keeps the first two segments of the system folder, e.g.
@@ -762,9 +758,8 @@ Public Class wizard
                 StopSearch = False
                 StopSearch = False
                 Me.cmdStopFile.Visible = True
-                Dim box2 = System.Environment.SystemDirectory
                 ' Keeps "C:\" from the system folder, so a full scan walks the whole system drive.
-                Path = Strings.Left(box2, 3)
+                Path = Strings.Left(System.Environment.SystemDirectory, 3)
                 If frmMain.ForceUninstall = True Then
                     ' In forced mode the disk search uses the typed name as is, without the digit
                     ' trimming that Filetxt_TextChanged applies.
@@ -1060,9 +1055,8 @@ Public Class wizard
 
             With Me.Fileslv
                 .BeginUpdate()
-                Dim what
-                Dim yy As Integer = .CheckedItems.Count
-                Dim y As Integer = .CheckedItems.Count
+                Dim ItemsLeft As Integer = .CheckedItems.Count
+                Dim ItemCount As Integer = .CheckedItems.Count
                 For Each listItem As Object In .CheckedItems
                     If listItem.Checked Then
                         BackingUp.Refresh()
@@ -1099,8 +1093,8 @@ Public Class wizard
                         End If
                         ' Progress counts down from 100 by the checked count: with 4 items it
                         ' reads 100, 75, 50, 25.
-                        BackingUp.pb1.Value = (yy / y) * 100
-                        yy = yy - 1
+                        BackingUp.pb1.Value = (ItemsLeft / ItemCount) * 100
+                        ItemsLeft = ItemsLeft - 1
                     End If
                 Next
                 .EndUpdate()

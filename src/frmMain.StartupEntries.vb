@@ -30,7 +30,6 @@ Partial Public Class frmMain
         Dim checkIt As Boolean
         Dim newCap As String
         Dim length As Object = Len(FilePath)
-        Dim lolo As Object = InStr(LCase(FilePath), ".ico")
         num = InStr(LCase(FilePath), ".exe")
         checkIt = num
 
@@ -60,35 +59,34 @@ Partial Public Class frmMain
 
 
     ''' <summary>
-    ''' Walks the private area recursively; only keys with no subkeys are read for values, so vall
+    ''' Walks the private area recursively; only keys with no subkeys are read for values, so KeyPath
     ''' must be a path under HKCU.
     ''' </summary>
-    Private Function GetDisabled(ByVal vall As String) As Integer
+    Private Function GetDisabled(ByVal KeyPath As String) As Integer
 
         Dim key As RegistryKey
         strPath = "Software\Startup Defender"
         Dim item As ListViewItem
         Dim lvsi As ListViewItem.ListViewSubItem
-        Dim Keubi As RegistryKey
-        Dim tol As String
+        Dim DisabledKey As RegistryKey
+        Dim RootPrefix As String
         'this is where we store our disabled items
         key = Registry.CurrentUser.CreateSubKey("Software\Startup Defender")
-        Dim settings As String
-        Keubi = Registry.CurrentUser.OpenSubKey(vall, True)
-        For Each k As String In Keubi.GetSubKeyNames
+        DisabledKey = Registry.CurrentUser.OpenSubKey(KeyPath, True)
+        For Each k As String In DisabledKey.GetSubKeyNames
 
             'read subkeys
-            GetDisabled(vall & "\" & k)
+            GetDisabled(KeyPath & "\" & k)
 
         Next
 
-        If Keubi.SubKeyCount = 0 Then
+        If DisabledKey.SubKeyCount = 0 Then
             Dim names() As String
             Dim index As Object
-            Keubi = Registry.CurrentUser.OpenSubKey(vall, True)
-            If Not Keubi Is Nothing Then
-                names = Keubi.GetValueNames
-                Keubi.Close()
+            DisabledKey = Registry.CurrentUser.OpenSubKey(KeyPath, True)
+            If Not DisabledKey Is Nothing Then
+                names = DisabledKey.GetValueNames
+                DisabledKey.Close()
             Else
                 Exit Function
             End If
@@ -100,31 +98,25 @@ Partial Public Class frmMain
                 'sets the sub items
                 item = startList.Items.Add(names(index), index)
                 lvsi = New ListViewItem.ListViewSubItem
-                lvsi.Text = ModReg.GetSettingString(Registry.CurrentUser, vall, names(index), False)
+                lvsi.Text = ModReg.GetSettingString(Registry.CurrentUser, KeyPath, names(index), False)
                 item.SubItems.Add(lvsi)
-                item.SubItems.Add(vall)
-                If InStr(vall, "HKEY_CURRENT_USER", CompareMethod.Text) Then
-                    tol = "HKEY_CURRENT_USER\"
-                    Dim toli As ListViewGroup
+                item.SubItems.Add(KeyPath)
+                If InStr(KeyPath, "HKEY_CURRENT_USER", CompareMethod.Text) Then
+                    RootPrefix = "HKEY_CURRENT_USER\"
                     ' Group 0 holds current-user entries and group 1 the machine and HKEY_USER
                     ' entries, so the list must have at least two groups.
-                    toli = startList.Groups.Item(0)
-                    item.Group = toli
-                ElseIf InStr(vall, "LOCAL_MACHINE", CompareMethod.Text) Then
-                    tol = "HKEY_LOCAL_MACHINE\"
-                    Dim toli As ListViewGroup
-                    toli = startList.Groups.Item(1)
-                    item.Group = toli
+                    item.Group = startList.Groups.Item(0)
+                ElseIf InStr(KeyPath, "LOCAL_MACHINE", CompareMethod.Text) Then
+                    RootPrefix = "HKEY_LOCAL_MACHINE\"
+                    item.Group = startList.Groups.Item(1)
 
-                ElseIf InStr(vall, "HKEY_USER", CompareMethod.Text) Then
-                    tol = "HKEY_USER\"
-                    Dim toli As ListViewGroup
-                    toli = startList.Groups.Item(1)
-                    item.Group = toli
+                ElseIf InStr(KeyPath, "HKEY_USER", CompareMethod.Text) Then
+                    RootPrefix = "HKEY_USER\"
+                    item.Group = startList.Groups.Item(1)
 
 
                 End If
-                item.SubItems.Add(tol) 'add the table path
+                item.SubItems.Add(RootPrefix) 'add the table path
 
 
 
@@ -138,17 +130,17 @@ Partial Public Class frmMain
     ''' "Start menu" entries are files, so they are moved back into a startup folder instead of
     ''' written to the registry.
     ''' </summary>
-    Public Function ReEnable(ByVal SeleNdx As Integer)
+    Public Function ReEnable(ByVal SelectIndex As Integer)
         'adds disabled item back to startup list
 
         Dim cap As String
         Dim checkIt As Boolean
-        Dim cse As RegistryKey
-        If startList.Items.Item(SeleNdx).SubItems(2).Text = "Start menu" Then
-            ReEnFolder(SeleNdx)
+        Dim OriginalRoot As RegistryKey
+        If startList.Items.Item(SelectIndex).SubItems(2).Text = "Start menu" Then
+            ReEnFolder(SelectIndex)
             Exit Function
         End If
-        cap = startList.Items.Item(SeleNdx).SubItems(3).Text
+        cap = startList.Items.Item(SelectIndex).SubItems(3).Text
         'Retrieve Keys And Values
 
         checkIt = InStr(cap, "CURRENT")
@@ -156,28 +148,28 @@ Partial Public Class frmMain
             ' The stored key path is "Software\Startup Defender\" (26 chars) plus the root prefix
             ' plus the original path, so 26 + 18 for "HKEY_CURRENT_USER\" = 44 characters are cut
             ' to get the original path back.
-            strPath2 = startList.Items.Item(SeleNdx).SubItems(2).Text.Substring(44, Len(startList.Items.Item(SeleNdx).SubItems(2).Text) - 44)
-            cse = Registry.CurrentUser
+            strPath2 = startList.Items.Item(SelectIndex).SubItems(2).Text.Substring(44, Len(startList.Items.Item(SelectIndex).SubItems(2).Text) - 44)
+            OriginalRoot = Registry.CurrentUser
         Else
             checkIt = InStr(cap, "MACHINE")
             If checkIt Then
                 ' 26 + 19 for "HKEY_LOCAL_MACHINE\" = 45 characters to cut.
-                strPath2 = startList.Items.Item(SeleNdx).SubItems(2).Text.Substring(45, Len(startList.Items.Item(SeleNdx).SubItems(2).Text) - 45)
-                cse = Registry.LocalMachine
+                strPath2 = startList.Items.Item(SelectIndex).SubItems(2).Text.Substring(45, Len(startList.Items.Item(SelectIndex).SubItems(2).Text) - 45)
+                OriginalRoot = Registry.LocalMachine
             Else
                 checkIt = InStr(cap, "HKEY_USER")
                 If checkIt Then
                     ' 26 + 10 for "HKEY_USER\" = 36 characters to cut.
-                    strPath2 = startList.Items.Item(SeleNdx).SubItems(2).Text.Substring(36, Len(startList.Items.Item(SeleNdx).SubItems(2).Text) - 36)
-                    cse = Registry.Users
+                    strPath2 = startList.Items.Item(SelectIndex).SubItems(2).Text.Substring(36, Len(startList.Items.Item(SelectIndex).SubItems(2).Text) - 36)
+                    OriginalRoot = Registry.Users
                 End If
             End If
         End If
-        Dim name = startList.Items.Item(SeleNdx).SubItems(0).Text
-        Dim val = startList.Items.Item(SeleNdx).SubItems(1).Text
+        Dim name = startList.Items.Item(SelectIndex).SubItems(0).Text
+        Dim val = startList.Items.Item(SelectIndex).SubItems(1).Text
         ' Restores the value as REG_SZ under the original root at the path cut from the stored key
         ' path.
-        ModReg.SaveSettingString(cse, strPath2, name, val, ModReg.SaveStringType.REG_SZ)
+        ModReg.SaveSettingString(OriginalRoot, strPath2, name, val, ModReg.SaveStringType.REG_SZ)
 
     End Function
 
@@ -188,67 +180,65 @@ Partial Public Class frmMain
             Exit Function
 
         End If
-        Dim Keubi As RegistryKey
-        Dim lvsi As ListViewItem.ListViewSubItem
+        Dim DisabledKey As RegistryKey
         ' Sub item 2 of a disabled entry is its path inside the private area, which lives under
         ' HKCU.
-        Keubi = Registry.CurrentUser.OpenSubKey(theString, True)
+        DisabledKey = Registry.CurrentUser.OpenSubKey(theString, True)
 
         'delete the received value from the disabled list entry  of registry table
-        Keubi.DeleteValue(startList.Items.Item(SelectIndex).SubItems(0).Text)
-        Keubi.Close()
+        DisabledKey.DeleteValue(startList.Items.Item(SelectIndex).SubItems(0).Text)
+        DisabledKey.Close()
 
     End Function
 
-    Public Function RemoveEnabled(ByVal SeleNdx As Integer)
+    Public Function RemoveEnabled(ByVal SelectIndex As Integer)
         'places a backup in the disabled section
         Dim cap As String
         Dim checkIt As Boolean
 
 
-        If startList.Items.Item(SeleNdx).SubItems(2).Text = "Start menu" Then
+        If startList.Items.Item(SelectIndex).SubItems(2).Text = "Start menu" Then
             Exit Function
 
         End If
-        cap = startList.Items.Item(SeleNdx).SubItems(3).Text
+        cap = startList.Items.Item(SelectIndex).SubItems(3).Text
 
 
-        Dim cse As RegistryKey
+        Dim OriginalRoot As RegistryKey
         checkIt = InStr(cap, "CURRENT")
         If checkIt Then
 
-            strPath2 = startList.Items.Item(SeleNdx).SubItems(2).Text.Substring(44, Len(startList.Items.Item(SeleNdx).SubItems(2).Text) - 44)
-            cse = Registry.CurrentUser
+            strPath2 = startList.Items.Item(SelectIndex).SubItems(2).Text.Substring(44, Len(startList.Items.Item(SelectIndex).SubItems(2).Text) - 44)
+            OriginalRoot = Registry.CurrentUser
         Else
             checkIt = InStr(cap, "MACHINE")
             If checkIt Then
-                strPath2 = startList.Items.Item(SeleNdx).SubItems(2).Text.Substring(45, Len(startList.Items.Item(SeleNdx).SubItems(2).Text) - 45)
-                cse = Registry.LocalMachine
+                strPath2 = startList.Items.Item(SelectIndex).SubItems(2).Text.Substring(45, Len(startList.Items.Item(SelectIndex).SubItems(2).Text) - 45)
+                OriginalRoot = Registry.LocalMachine
             Else
                 checkIt = InStr(cap, "HKEY_USER")
                 If checkIt Then
-                    strPath2 = startList.Items.Item(SeleNdx).SubItems(2).Text.Substring(36, Len(startList.Items.Item(SeleNdx).SubItems(2).Text) - 36)
-                    cse = Registry.Users
+                    strPath2 = startList.Items.Item(SelectIndex).SubItems(2).Text.Substring(36, Len(startList.Items.Item(SelectIndex).SubItems(2).Text) - 36)
+                    OriginalRoot = Registry.Users
                 End If
             End If
         End If
-        Dim name = startList.Items.Item(SeleNdx).SubItems(0).Text
-        Dim val = startList.Items.Item(SeleNdx).SubItems(1).Text
+        Dim name = startList.Items.Item(SelectIndex).SubItems(0).Text
+        Dim val = startList.Items.Item(SelectIndex).SubItems(1).Text
 
-        ModReg.SaveSettingString(cse, strPath2, name, val, ModReg.SaveStringType.REG_SZ)
+        ModReg.SaveSettingString(OriginalRoot, strPath2, name, val, ModReg.SaveStringType.REG_SZ)
     End Function
 
-    Public Function Disable(ByVal SeliNdx As Integer)
+    Public Function Disable(ByVal SelectIndex As Integer)
         'this function is used to disable startup programs
         Dim key As RegistryKey
-        Dim Keybi As RegistryKey
-        Dim str = startList
-        If str.Items.Item(SeliNdx).SubItems(2).Text = "Start menu" Then
-            DisableFolder(SeliNdx)
+        Dim EntryKey As RegistryKey
+        If startList.Items.Item(SelectIndex).SubItems(2).Text = "Start menu" Then
+            DisableFolder(SelectIndex)
             Exit Function
         End If
 
-        Dim capt As String = str.Items.Item(SeliNdx).SubItems(3).Text
+        Dim capt As String = startList.Items.Item(SelectIndex).SubItems(3).Text
         If InStr(capt, "LOCAL_MACHINE") Then
 
 
@@ -256,26 +246,26 @@ Partial Public Class frmMain
 
             ' An entry whose key path is already in the private area is only deleted there, under
             ' HKCU; nothing is copied.
-            If InStr(startList.Items.Item(SeliNdx).SubItems(2).Text, "Startup Defender") Then
+            If InStr(startList.Items.Item(SelectIndex).SubItems(2).Text, "Startup Defender") Then
                 key = Registry.CurrentUser
-                Keybi = key.OpenSubKey(startList.Items.Item(SeliNdx).SubItems(2).Text, True)
-                If Not Keybi Is Nothing Then
-                    Keybi.DeleteValue(startList.Items.Item(SeliNdx).SubItems(0).Text)
-                    Keybi.Close()
+                EntryKey = key.OpenSubKey(startList.Items.Item(SelectIndex).SubItems(2).Text, True)
+                If Not EntryKey Is Nothing Then
+                    EntryKey.DeleteValue(startList.Items.Item(SelectIndex).SubItems(0).Text)
+                    EntryKey.Close()
                 End If
             Else
 
-                Keybi = key.OpenSubKey(startList.Items.Item(SeliNdx).SubItems(2).Text, True)
+                EntryKey = key.OpenSubKey(startList.Items.Item(SelectIndex).SubItems(2).Text, True)
 
-                If Not Keybi Is Nothing Then
-                    Keybi.DeleteValue(startList.Items.Item(SeliNdx).SubItems(0).Text)
-                    Keybi.Close()
+                If Not EntryKey Is Nothing Then
+                    EntryKey.DeleteValue(startList.Items.Item(SelectIndex).SubItems(0).Text)
+                    EntryKey.Close()
                 End If
 
                 ' Stores the value under HKCU at a path that mirrors where it came from, e.g.
                 ' "Software\Startup Defender\HKEY_LOCAL_MACHINE\" followed by the original Run key
                 ' path; ReEnable relies on this layout.
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Startup Defender\" & capt & startList.Items.Item(SeliNdx).SubItems(2).Text, startList.Items.Item(SeliNdx).SubItems(0).Text, startList.Items.Item(SeliNdx).SubItems(1).Text)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Startup Defender\" & capt & startList.Items.Item(SelectIndex).SubItems(2).Text, startList.Items.Item(SelectIndex).SubItems(0).Text, startList.Items.Item(SelectIndex).SubItems(1).Text)
             End If
         End If
 
@@ -289,52 +279,52 @@ Partial Public Class frmMain
             Else
                 key = Registry.Users
             End If
-            If InStr(startList.Items.Item(SeliNdx).SubItems(2).Text, "Startup Defender") Then
+            If InStr(startList.Items.Item(SelectIndex).SubItems(2).Text, "Startup Defender") Then
                 key = Registry.CurrentUser
-                Keybi = key.OpenSubKey(startList.Items.Item(SeliNdx).SubItems(2).Text, True)
-                If Not Keybi Is Nothing Then
-                    Keybi.DeleteValue(startList.Items.Item(SeliNdx).SubItems(0).Text)
-                    Keybi.Close()
+                EntryKey = key.OpenSubKey(startList.Items.Item(SelectIndex).SubItems(2).Text, True)
+                If Not EntryKey Is Nothing Then
+                    EntryKey.DeleteValue(startList.Items.Item(SelectIndex).SubItems(0).Text)
+                    EntryKey.Close()
                 End If
             Else
 
-                Keybi = key.OpenSubKey(startList.Items.Item(SeliNdx).SubItems(2).Text, True)
+                EntryKey = key.OpenSubKey(startList.Items.Item(SelectIndex).SubItems(2).Text, True)
 
-                If Not Keybi Is Nothing Then
-                    Keybi.DeleteValue(startList.Items.Item(SeliNdx).SubItems(0).Text)
-                    Keybi.Close()
+                If Not EntryKey Is Nothing Then
+                    EntryKey.DeleteValue(startList.Items.Item(SelectIndex).SubItems(0).Text)
+                    EntryKey.Close()
                 End If
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Startup Defender\" & capt & startList.Items.Item(SeliNdx).SubItems(2).Text, startList.Items.Item(SeliNdx).SubItems(0).Text, startList.Items.Item(SeliNdx).SubItems(1).Text)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Startup Defender\" & capt & startList.Items.Item(SelectIndex).SubItems(2).Text, startList.Items.Item(SelectIndex).SubItems(0).Text, startList.Items.Item(SelectIndex).SubItems(1).Text)
             End If
         End If
 
 
     End Function
 
-    Public Function DisableFolder(ByVal SeliNdx As Integer)
+    Public Function DisableFolder(ByVal SelectIndex As Integer)
         Dim name = Environment.UserName
         ' The all-users startup folder is the common one, wherever the system keeps it.
         Dim path = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
-        If startList.Items.Item(SeliNdx).Checked = False Then
+        If startList.Items.Item(SelectIndex).Checked = False Then
             ' A file path that contains the user name belongs to the per-user startup folder; any
             ' other goes to the all-users folder.
-            If InStr(startList.Items.Item(SeliNdx).SubItems(1).Text, name) Then
-                My.Computer.FileSystem.MoveFile(startList.Items.Item(SeliNdx).SubItems(1).Text, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & startList.Items.Item(SeliNdx).Text)
+            If InStr(startList.Items.Item(SelectIndex).SubItems(1).Text, name) Then
+                My.Computer.FileSystem.MoveFile(startList.Items.Item(SelectIndex).SubItems(1).Text, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & startList.Items.Item(SelectIndex).Text)
             Else
-                My.Computer.FileSystem.MoveFile(startList.Items.Item(SeliNdx).SubItems(1).Text, path & "\" & startList.Items.Item(SeliNdx).Text)
+                My.Computer.FileSystem.MoveFile(startList.Items.Item(SelectIndex).SubItems(1).Text, path & "\" & startList.Items.Item(SelectIndex).Text)
 
             End If
         Else
-            If InStr(startList.Items.Item(SeliNdx).SubItems(1).Text, name) Then
+            If InStr(startList.Items.Item(SelectIndex).SubItems(1).Text, name) Then
                 ' Disabled files are moved into a "Disabled" subfolder of the same startup folder,
                 ' and that subfolder is then marked hidden.
-                My.Computer.FileSystem.MoveFile(startList.Items.Item(SeliNdx).SubItems(1).Text, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\Disabled\" & startList.Items.Item(SeliNdx).Text)
+                My.Computer.FileSystem.MoveFile(startList.Items.Item(SelectIndex).SubItems(1).Text, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\Disabled\" & startList.Items.Item(SelectIndex).Text)
                 IO.File.SetAttributes(Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\Disabled\", IO.FileAttributes.Hidden)
-            ElseIf (File.Exists(startList.Items.Item(SeliNdx).SubItems(1).Text)) Then
-                My.Computer.FileSystem.MoveFile(startList.Items.Item(SeliNdx).SubItems(1).Text, path & "\Disabled\" & startList.Items.Item(SeliNdx).Text)
+            ElseIf (File.Exists(startList.Items.Item(SelectIndex).SubItems(1).Text)) Then
+                My.Computer.FileSystem.MoveFile(startList.Items.Item(SelectIndex).SubItems(1).Text, path & "\Disabled\" & startList.Items.Item(SelectIndex).Text)
                 IO.File.SetAttributes(path & "\Disabled\", IO.FileAttributes.Hidden)
             Else
-                MsgBox("Item " & startList.Items.Item(SeliNdx).SubItems(0).Text & " was not found and cannot be removed or disabled permanently", MsgBoxStyle.Information)
+                MsgBox("Item " & startList.Items.Item(SelectIndex).SubItems(0).Text & " was not found and cannot be removed or disabled permanently", MsgBoxStyle.Information)
             End If
 
 
@@ -343,23 +333,23 @@ Partial Public Class frmMain
         RefreshAll()
     End Function
 
-    Public Function ReEnFolder(ByVal SeleNdx)
+    Public Function ReEnFolder(ByVal SelectIndex)
         Dim name = Environment.UserName
         Dim path = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
 
 
-        If File.Exists(startList.Items(SeleNdx).SubItems(1).Text) Then
+        If File.Exists(startList.Items(SelectIndex).SubItems(1).Text) Then
 
             ' Sub item 3 tells which startup folder the file came from: containing the user name
             ' means the per-user one.
-            If Not InStr(startList.Items(SeleNdx).SubItems(3).Text, name) = 0 Then
-                My.Computer.FileSystem.MoveFile(startList.Items(SeleNdx).SubItems(1).Text, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & startList.Items(SeleNdx).Text)
+            If Not InStr(startList.Items(SelectIndex).SubItems(3).Text, name) = 0 Then
+                My.Computer.FileSystem.MoveFile(startList.Items(SelectIndex).SubItems(1).Text, Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & startList.Items(SelectIndex).Text)
             Else
-                My.Computer.FileSystem.MoveFile(startList.Items(SeleNdx).SubItems(1).Text, path & "\" & startList.Items(SeleNdx).Text)
+                My.Computer.FileSystem.MoveFile(startList.Items(SelectIndex).SubItems(1).Text, path & "\" & startList.Items(SelectIndex).Text)
 
             End If
         Else
-            MsgBox("Item " & startList.Items(SeleNdx).SubItems(0).Text & " could not be renabled the file is missing or corrupt. ", MsgBoxStyle.Information)
+            MsgBox("Item " & startList.Items(SelectIndex).SubItems(0).Text & " could not be renabled the file is missing or corrupt. ", MsgBoxStyle.Information)
         End If
 
     End Function
@@ -385,7 +375,7 @@ Partial Public Class frmMain
 
         Dim cap As String = startList.Items(SelIndex2).SubItems(3).Text
         Dim key As RegistryKey
-        Dim Keybi As RegistryKey
+        Dim EntryKey As RegistryKey
         ' Unchecked entries are disabled copies kept in the private area under HKCU; checked ones
         ' are deleted from their original root.
         If startList.Items.Item(SelIndex2).Checked = False Then
@@ -407,11 +397,11 @@ Partial Public Class frmMain
         End If
 
 
-        Keybi = key.OpenSubKey(startList.Items.Item(SelIndex2).SubItems(2).Text, True)
+        EntryKey = key.OpenSubKey(startList.Items.Item(SelIndex2).SubItems(2).Text, True)
 
-        If Not Keybi Is Nothing Then
-            Keybi.DeleteValue(startList.Items.Item(SelIndex2).SubItems(0).Text)
-            Keybi.Close()
+        If Not EntryKey Is Nothing Then
+            EntryKey.DeleteValue(startList.Items.Item(SelIndex2).SubItems(0).Text)
+            EntryKey.Close()
             ' The list item is only removed once the registry value was deleted.
             startList.Items.Item(SelIndex2).Remove()
 
