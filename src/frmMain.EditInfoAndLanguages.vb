@@ -398,9 +398,6 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub ActionButtonElement11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActionButtonElement11.Click
 
-        Dim SavingVersion As DateTime
-        SavingVersion = Now
-
         RegBackupSave.InitialDirectory = System.Windows.Forms.Application.StartupPath
 
             RegBackupSave.ShowDialog()
@@ -479,10 +476,8 @@ Partial Public Class frmMain
         If InStr(addspaces, " ") Then
 
             Dim SplitWord() As String = addspaces.Split(" ")
-            Dim Word1 = SplitWord(0)
-            Dim Word2 = SplitWord(1)
 
-            Return Word1 & vbNewLine & Word2
+            Return SplitWord(0) & vbNewLine & SplitWord(1)
 
         Else
             Return addspaces
@@ -597,7 +592,6 @@ Partial Public Class frmMain
         Dim files() As String
         Dim subDirs() As String = New String(0) {}
 
-        Dim i As Integer = 0
         subDirs = Directory.GetDirectories(dirN)
         For Each subDir In subDirs
             AddDirectoryToList(subDir)

@@ -121,17 +121,17 @@ Partial Public Class frmMain
             ' A hive text containing "local" in any case reads from LocalMachine. Any other value
             ' reads from CurrentUser.
             If InStr(LCase(lvwPathFiles.Items(selectedIndex).SubItems(10).Text), "local") <> 0 Then
-                Dim RegKeyCurrentUser As Microsoft.Win32.RegistryKey
-                RegKeyCurrentUser = Microsoft.Win32.Registry.LocalMachine
-                Dim REGKEY As String
-                REGKEY = lvwPathFiles.Items(selectedIndex).SubItems(2).Text
+                Dim Hive As Microsoft.Win32.RegistryKey
+                Hive = Microsoft.Win32.Registry.LocalMachine
+                Dim KeyName As String
+                KeyName = lvwPathFiles.Items(selectedIndex).SubItems(2).Text
 
                 ' A non-blank DirectorySize stored under the key is shown directly. Only a blank
                 ' value starts GetDirSize on a background thread, with Timer1 enabled at the same
                 ' time.
-                If Trim(GetSettingString(RegKeyCurrentUser, REGKEY, "DirectorySize", False)) <> "" Then
+                If Trim(GetSettingString(Hive, KeyName, "DirectorySize", False)) <> "" Then
 
-                    TextBox4.Text = GetSettingString(RegKeyCurrentUser, REGKEY, "DirectorySize", False)
+                    TextBox4.Text = GetSettingString(Hive, KeyName, "DirectorySize", False)
                 Else
                     Thread = New Threading.Thread(AddressOf GetDirSize)
                     TextBox4.Text = "Calculating....."
@@ -140,13 +140,13 @@ Partial Public Class frmMain
 
                 End If
             Else
-                Dim RegKeyCurrentUser As Microsoft.Win32.RegistryKey
-                RegKeyCurrentUser = Microsoft.Win32.Registry.CurrentUser
-                Dim REGKEY As String
-                REGKEY = lvwPathFiles.Items(selectedIndex).SubItems(2).Text
-                If Trim(GetSettingString(RegKeyCurrentUser, REGKEY, "DirectorySize", False)) <> "" Then
+                Dim Hive As Microsoft.Win32.RegistryKey
+                Hive = Microsoft.Win32.Registry.CurrentUser
+                Dim KeyName As String
+                KeyName = lvwPathFiles.Items(selectedIndex).SubItems(2).Text
+                If Trim(GetSettingString(Hive, KeyName, "DirectorySize", False)) <> "" Then
 
-                    TextBox4.Text = GetSettingString(RegKeyCurrentUser, REGKEY, "DirectorySize", False)
+                    TextBox4.Text = GetSettingString(Hive, KeyName, "DirectorySize", False)
                 Else
                     Thread = New Threading.Thread(AddressOf GetDirSize)
                     TextBox4.Text = "Calculating....."

@@ -81,7 +81,6 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ActionButtonElement9_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButtonElement9.Click
-        Dim Pacchetto4
         ' An empty display name means no program is selected.
         If Trim(lbDisplayName.Text) = "" Then Return
 
@@ -93,8 +92,6 @@ Partial Public Class frmMain
             DeleteKey(If(lvwPathFiles.Items(SelIndex).SubItems(10).Text = "My Computer\HKEY_CURRENT_USER\", Registry.CurrentUser, Registry.LocalMachine), lvwPathFiles.Items(SelIndex).SubItems(2).Text)
             lvwPathFiles.Items(SelIndex).Remove()
         Else
-            Pacchetto4 = lvwPathFiles.Items.Find("dd", True)
-
             Exit Sub
         End If
 
@@ -343,7 +340,6 @@ Partial Public Class frmMain
         Try
             Application.DoEvents()
             Dim i As ListViewItem
-            Dim tXdir As String
             Call ResetAll()
             ' This scan turns on all three file types whatever the checkboxes show, and turns them
             ' off again afterwards so later scans don't inherit them.
@@ -356,8 +352,7 @@ Partial Public Class frmMain
                 For Each i In .CheckedItems
                     ' Drive items must start with a root like "D:\", since only the first three
                     ' characters are used.
-                    tXdir = i.Text.ToString.Substring(0, 3)
-                    SearchDrive(tXdir)
+                    SearchDrive(i.Text.ToString.Substring(0, 3))
 
                 Next
             End With
@@ -463,8 +458,6 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ActionButtonElement24_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButtonElement24.Click
-        Dim Fset1
-
         ' An empty list exits silently, leaving the counters as they are.
         If FilesList.Items.Count = 0 Then Exit Sub
         If AnyChecked2(FilesList) = True Then
@@ -475,8 +468,7 @@ Partial Public Class frmMain
                 FilesList.Items.Clear()
                 ' The summary line is added only when something was reclaimed.
                 If Removed > 0 Then
-                    Fset1 = Change(Removed) & " Where reclaimed from your hard drive."
-                    FilesList.Items.Add(Fset1)
+                    FilesList.Items.Add(Change(Removed) & " Where reclaimed from your hard drive.")
                 End If
                 ToolStripStatusLabel2.Text = ""
                 numfiles.Text = "Number of files to be removed: "

@@ -134,7 +134,7 @@ Partial Public Class frmMain
         Dim dirInfo As IO.DirectoryInfo = _
             New _
                 IO.DirectoryInfo(DirPath.TrimEnd(New _
-            Char() {CType("\", Char)}))
+            Char() {"\"c}))
 
         ' Bij de huidige map alle bestanden vlijten en die groottes bij elkaar optellen
         For Each fleInfo In dirInfo.GetFiles()
