@@ -11,6 +11,4 @@ Imports Cleanse.clsWSH
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region "Designer"
-#End Region
 End Class

@@ -4,10 +4,6 @@ Imports Microsoft.Win32
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region "List of Functions"
-
-#End Region
-
 #Region "Variables"
 
     ''' <summary>
